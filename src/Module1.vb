@@ -1300,7 +1300,7 @@ Module Module1
     ''' </summary>
     Function GetPath() As String
         Return System.IO.Path.GetDirectoryName( _
-               System.Reflection.Assembly.GetExecutingAssembly().GetName().CodeBase)
+               New Uri(System.Reflection.Assembly.GetExecutingAssembly().GetName().CodeBase).LocalPath)
     End Function
 
 #Region "Structures-Types-Enumerations"

@@ -541,7 +541,7 @@ Partial Public Class frmBattle1
                 With picPlanet(i)
                     ' Draws from the beam origin to the centre of each in-range planet's picture
                     ' box.
-                    e.Graphics.DrawLine(New Pen(Color.Cyan), Ionx1, Iony1, .Left + .Width / 2, .Top + .Height / 2)
+                    e.Graphics.DrawLine(New Pen(Color.Cyan), Ionx1, Iony1, .Left + .Width \ 2, .Top + .Height \ 2)
                 End With
             End If
         Next
@@ -575,7 +575,7 @@ Partial Public Class frmBattle1
         For Each i In EllipseCount
             If i <> 0 Then
                 With picPlanet(i)
-                    e.Graphics.DrawLine(New Pen(Color.Magenta), picPlanetx1, picPlanety1, .Left + .Width / 2, .Top + .Height / 2)
+                    e.Graphics.DrawLine(New Pen(Color.Magenta), picPlanetx1, picPlanety1, .Left + .Width \ 2, .Top + .Height \ 2)
                 End With
             End If
         Next

@@ -23,11 +23,10 @@ Partial Public Class frmBattle1
                 ' here.
                 If pathShip1Worm <> "" AndAlso pathShip1Sab <> "" Then
                     'Ship 1 plan path
-                    e.Graphics.DrawString(pathShip1Worm, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip1WormX, pathShip1WormY)
-                    ' Nothing passed as the FontStyle argument is 0, which is FontStyle.Regular.
+                    e.Graphics.DrawString(pathShip1Worm, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip1WormX, pathShip1WormY)
                     ' The label pair always uses the same font size and brush colour as every
                     ' other string drawn here.
-                    e.Graphics.DrawString(pathShip1Sab, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip1SabX, pathShip1SabY)
+                    e.Graphics.DrawString(pathShip1Sab, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip1SabX, pathShip1SabY)
                 End If
 
                 ' Ship 2's movement labels are drawn on the panel ship 1 selected as well. They
@@ -35,26 +34,26 @@ Partial Public Class frmBattle1
                 ' sharing a position.
                 If pathShip2Worm <> "" AndAlso pathShip2Sab <> "" Then
                     'Ship 2 plan path
-                    e.Graphics.DrawString(pathShip2Worm, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip2WormX, pathShip2WormY)
+                    e.Graphics.DrawString(pathShip2Worm, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip2WormX, pathShip2WormY)
                     ' Text drawn later paints over earlier text. If the ship 2 labels and ship 1
                     ' labels are ever given overlapping coordinates, ship 2's text ends up on top,
                     ' and the plan number block drawn below covers both.
-                    e.Graphics.DrawString(pathShip2Sab, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip2SabX, pathShip2SabY)
+                    e.Graphics.DrawString(pathShip2Sab, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip2SabX, pathShip2SabY)
                 End If
 
                 'If ship 1 plan path is set
                 If pathShip1Worm1 <> "" Or pathShip1Sab1 <> "" Then
                     'Ship 1 plan path number
-                    e.Graphics.DrawString(pathShip1Num, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipNumX, pathShipNumY)
+                    e.Graphics.DrawString(pathShip1Num, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipNumX, pathShipNumY)
                     'Ship 1 plan path
-                    e.Graphics.DrawString(pathShip1Worm1, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipWormX, pathShipWormY)
+                    e.Graphics.DrawString(pathShip1Worm1, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipWormX, pathShipWormY)
                     ' The block around this line is guarded by Or, not AndAlso. The plan number is
                     ' drawn when either value is set, and the value that is still empty draws as
                     ' an empty string, which shows nothing. These three strings use the shared
                     ' pathShipNum, pathShipWorm and pathShipSab positions that ship 2's block also
                     ' uses. They never overlap on one panel, because only one of the two branches
                     ' runs per paint.
-                    e.Graphics.DrawString(pathShip1Sab1, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipSabX, pathShipSabY)
+                    e.Graphics.DrawString(pathShip1Sab1, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipSabX, pathShipSabY)
                 End If
                 '//////////////////////////////////////////////////////////////////////////////
             ElseIf ship2Path = "path0" Then
@@ -63,27 +62,27 @@ Partial Public Class frmBattle1
                 ' show whichever ship made the selection.
                 If pathShip1Worm <> "" AndAlso pathShip1Sab <> "" Then
                     'Ship 1 plan path
-                    e.Graphics.DrawString(pathShip1Worm, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip1WormX, pathShip1WormY)
-                    e.Graphics.DrawString(pathShip1Sab, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip1SabX, pathShip1SabY)
+                    e.Graphics.DrawString(pathShip1Worm, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip1WormX, pathShip1WormY)
+                    e.Graphics.DrawString(pathShip1Sab, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip1SabX, pathShip1SabY)
                 End If
 
                 If pathShip2Worm <> "" AndAlso pathShip2Sab <> "" Then
                     'Ship 2 plan path
-                    e.Graphics.DrawString(pathShip2Worm, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip2WormX, pathShip2WormY)
-                    e.Graphics.DrawString(pathShip2Sab, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip2SabX, pathShip2SabY)
+                    e.Graphics.DrawString(pathShip2Worm, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip2WormX, pathShip2WormY)
+                    e.Graphics.DrawString(pathShip2Sab, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip2SabX, pathShip2SabY)
                 End If
 
                 'If ship 2 plan path is set
                 If pathShip2Worm2 <> "" Or pathShip2Sab2 <> "" Then
                     'Ship 2 plan path number
-                    e.Graphics.DrawString(pathShip2Num, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipNumX, pathShipNumY)
+                    e.Graphics.DrawString(pathShip2Num, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipNumX, pathShipNumY)
                     'Ship 2 plan path
-                    e.Graphics.DrawString(pathShip2Worm2, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipWormX, pathShipWormY)
+                    e.Graphics.DrawString(pathShip2Worm2, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipWormX, pathShipWormY)
                     ' Ship 2's plan values come from the variables ending in 2, and ship 1's from
                     ' those ending in 1. Both are drawn at the same shared positions, so the
                     ' number and values land in the same place on the panel regardless of which
                     ' ship chose it.
-                    e.Graphics.DrawString(pathShip2Sab2, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipSabX, pathShipSabY)
+                    e.Graphics.DrawString(pathShip2Sab2, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipSabX, pathShipSabY)
                 End If
             End If
             '//////////////////////////////////////////////////////////////////////////////
@@ -93,23 +92,23 @@ Partial Public Class frmBattle1
             If ship1Path = "path1" Then
                 If pathShip1Worm <> "" AndAlso pathShip1Sab <> "" Then
                     'Ship 1 plan path
-                    e.Graphics.DrawString(pathShip1Worm, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip1WormX, pathShip1WormY)
-                    e.Graphics.DrawString(pathShip1Sab, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip1SabX, pathShip1SabY)
+                    e.Graphics.DrawString(pathShip1Worm, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip1WormX, pathShip1WormY)
+                    e.Graphics.DrawString(pathShip1Sab, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip1SabX, pathShip1SabY)
                 End If
 
                 If pathShip2Worm <> "" AndAlso pathShip2Sab <> "" Then
                     'Ship 2 plan path
-                    e.Graphics.DrawString(pathShip2Worm, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip2WormX, pathShip2WormY)
-                    e.Graphics.DrawString(pathShip2Sab, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip2SabX, pathShip2SabY)
+                    e.Graphics.DrawString(pathShip2Worm, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip2WormX, pathShip2WormY)
+                    e.Graphics.DrawString(pathShip2Sab, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip2SabX, pathShip2SabY)
                 End If
 
                 'If ship 1 plan path is set
                 If pathShip1Worm1 <> "" Or pathShip1Sab1 <> "" Then
                     'Ship 1 plan path number
-                    e.Graphics.DrawString(pathShip1Num, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipNumX, pathShipNumY)
+                    e.Graphics.DrawString(pathShip1Num, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipNumX, pathShipNumY)
                     'Ship 1 plan path
-                    e.Graphics.DrawString(pathShip1Worm1, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipWormX, pathShipWormY)
-                    e.Graphics.DrawString(pathShip1Sab1, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipSabX, pathShipSabY)
+                    e.Graphics.DrawString(pathShip1Worm1, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipWormX, pathShipWormY)
+                    e.Graphics.DrawString(pathShip1Sab1, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipSabX, pathShipSabY)
                 End If
                 '//////////////////////////////////////////////////////////////////////////////
             ElseIf ship2Path = "path1" Then
@@ -117,26 +116,26 @@ Partial Public Class frmBattle1
                 ' drawn before the plan number block so that the number and values paint on top.
                 If pathShip1Worm <> "" AndAlso pathShip1Sab <> "" Then
                     'Ship 1 plan path
-                    e.Graphics.DrawString(pathShip1Worm, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip1WormX, pathShip1WormY)
-                    e.Graphics.DrawString(pathShip1Sab, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip1SabX, pathShip1SabY)
+                    e.Graphics.DrawString(pathShip1Worm, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip1WormX, pathShip1WormY)
+                    e.Graphics.DrawString(pathShip1Sab, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip1SabX, pathShip1SabY)
                 End If
 
                 If pathShip2Worm <> "" AndAlso pathShip2Sab <> "" Then
                     'Ship 2 plan path
-                    e.Graphics.DrawString(pathShip2Worm, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip2WormX, pathShip2WormY)
-                    e.Graphics.DrawString(pathShip2Sab, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip2SabX, pathShip2SabY)
+                    e.Graphics.DrawString(pathShip2Worm, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip2WormX, pathShip2WormY)
+                    e.Graphics.DrawString(pathShip2Sab, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip2SabX, pathShip2SabY)
                 End If
 
                 'If ship 2 plan path is set
                 If pathShip2Worm2 <> "" OrElse pathShip2Sab2 <> "" Then
                     'Ship 2 plan path number
-                    e.Graphics.DrawString(pathShip2Num, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipNumX, pathShipNumY)
+                    e.Graphics.DrawString(pathShip2Num, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipNumX, pathShipNumY)
                     'Ship 2 plan path
-                    e.Graphics.DrawString(pathShip2Worm2, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipWormX, pathShipWormY)
+                    e.Graphics.DrawString(pathShip2Worm2, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipWormX, pathShipWormY)
                     ' The test above this block uses OrElse where most branches use Or. Both sides
                     ' are plain string comparisons with no side effects, so short-circuiting
                     ' changes nothing and the block runs in the same cases either way.
-                    e.Graphics.DrawString(pathShip2Sab2, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipSabX, pathShipSabY)
+                    e.Graphics.DrawString(pathShip2Sab2, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipSabX, pathShipSabY)
                 End If
             End If
             '//////////////////////////////////////////////////////////////////////////////
@@ -146,47 +145,47 @@ Partial Public Class frmBattle1
             If ship1Path = "path2" Then
                 If pathShip1Worm <> "" AndAlso pathShip1Sab <> "" Then
                     'Ship 1 plan path
-                    e.Graphics.DrawString(pathShip1Worm, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip1WormX, pathShip1WormY)
-                    e.Graphics.DrawString(pathShip1Sab, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip1SabX, pathShip1SabY)
+                    e.Graphics.DrawString(pathShip1Worm, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip1WormX, pathShip1WormY)
+                    e.Graphics.DrawString(pathShip1Sab, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip1SabX, pathShip1SabY)
                 End If
 
                 If pathShip2Worm <> "" AndAlso pathShip2Sab <> "" Then
                     'Ship 2 plan path
-                    e.Graphics.DrawString(pathShip2Worm, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip2WormX, pathShip2WormY)
-                    e.Graphics.DrawString(pathShip2Sab, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip2SabX, pathShip2SabY)
+                    e.Graphics.DrawString(pathShip2Worm, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip2WormX, pathShip2WormY)
+                    e.Graphics.DrawString(pathShip2Sab, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip2SabX, pathShip2SabY)
                 End If
 
                 'If ship 1 plan path is set
                 If pathShip1Worm1 <> "" OrElse pathShip1Sab1 <> "" Then
                     'Ship 1 plan path number
-                    e.Graphics.DrawString(pathShip1Num, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipNumX, pathShipNumY)
+                    e.Graphics.DrawString(pathShip1Num, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipNumX, pathShipNumY)
                     'Ship 1 plan path
-                    e.Graphics.DrawString(pathShip1Worm1, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipWormX, pathShipWormY)
+                    e.Graphics.DrawString(pathShip1Worm1, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipWormX, pathShipWormY)
                     ' This ship 1 test also uses OrElse. The outcome matches the Or tests in the
                     ' other panels because neither comparison has a side effect.
-                    e.Graphics.DrawString(pathShip1Sab1, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipSabX, pathShipSabY)
+                    e.Graphics.DrawString(pathShip1Sab1, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipSabX, pathShipSabY)
                 End If
                 '//////////////////////////////////////////////////////////////////////////////
             ElseIf ship2Path = "path2" Then
                 If pathShip1Worm <> "" AndAlso pathShip1Sab <> "" Then
                     'Ship 1 plan path
-                    e.Graphics.DrawString(pathShip1Worm, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip1WormX, pathShip1WormY)
-                    e.Graphics.DrawString(pathShip1Sab, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip1SabX, pathShip1SabY)
+                    e.Graphics.DrawString(pathShip1Worm, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip1WormX, pathShip1WormY)
+                    e.Graphics.DrawString(pathShip1Sab, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip1SabX, pathShip1SabY)
                 End If
 
                 If pathShip2Worm <> "" AndAlso pathShip2Sab <> "" Then
                     'Ship 2 plan path
-                    e.Graphics.DrawString(pathShip2Worm, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip2WormX, pathShip2WormY)
-                    e.Graphics.DrawString(pathShip2Sab, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip2SabX, pathShip2SabY)
+                    e.Graphics.DrawString(pathShip2Worm, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip2WormX, pathShip2WormY)
+                    e.Graphics.DrawString(pathShip2Sab, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip2SabX, pathShip2SabY)
                 End If
 
                 'If ship 2 plan path is set
                 If pathShip2Worm2 <> "" Or pathShip2Sab2 <> "" Then
                     'Ship 2 plan path number
-                    e.Graphics.DrawString(pathShip2Num, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipNumX, pathShipNumY)
+                    e.Graphics.DrawString(pathShip2Num, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipNumX, pathShipNumY)
                     'Ship 2 plan path
-                    e.Graphics.DrawString(pathShip2Worm2, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipWormX, pathShipWormY)
-                    e.Graphics.DrawString(pathShip2Sab2, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipSabX, pathShipSabY)
+                    e.Graphics.DrawString(pathShip2Worm2, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipWormX, pathShipWormY)
+                    e.Graphics.DrawString(pathShip2Sab2, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipSabX, pathShipSabY)
                 End If
             End If
             '//////////////////////////////////////////////////////////////////////////////
@@ -196,45 +195,45 @@ Partial Public Class frmBattle1
             If ship1Path = "path3" Then
                 If pathShip1Worm <> "" AndAlso pathShip1Sab <> "" Then
                     'Ship 1 plan path
-                    e.Graphics.DrawString(pathShip1Worm, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip1WormX, pathShip1WormY)
-                    e.Graphics.DrawString(pathShip1Sab, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip1SabX, pathShip1SabY)
+                    e.Graphics.DrawString(pathShip1Worm, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip1WormX, pathShip1WormY)
+                    e.Graphics.DrawString(pathShip1Sab, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip1SabX, pathShip1SabY)
                 End If
 
                 If pathShip2Worm <> "" AndAlso pathShip2Sab <> "" Then
                     'Ship 2 plan path
-                    e.Graphics.DrawString(pathShip2Worm, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip2WormX, pathShip2WormY)
-                    e.Graphics.DrawString(pathShip2Sab, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip2SabX, pathShip2SabY)
+                    e.Graphics.DrawString(pathShip2Worm, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip2WormX, pathShip2WormY)
+                    e.Graphics.DrawString(pathShip2Sab, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip2SabX, pathShip2SabY)
                 End If
 
                 'If ship 1 plan path is set
                 If pathShip1Worm1 <> "" Or pathShip1Sab1 <> "" Then
                     'Ship 1 plan path number
-                    e.Graphics.DrawString(pathShip1Num, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipNumX, pathShipNumY)
+                    e.Graphics.DrawString(pathShip1Num, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipNumX, pathShipNumY)
                     'Ship 1 plan path
-                    e.Graphics.DrawString(pathShip1Worm1, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipWormX, pathShipWormY)
-                    e.Graphics.DrawString(pathShip1Sab1, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipSabX, pathShipSabY)
+                    e.Graphics.DrawString(pathShip1Worm1, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipWormX, pathShipWormY)
+                    e.Graphics.DrawString(pathShip1Sab1, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipSabX, pathShipSabY)
                 End If
                 '//////////////////////////////////////////////////////////////////////////////
             ElseIf ship2Path = "path3" Then
                 If pathShip1Worm <> "" AndAlso pathShip1Sab <> "" Then
                     'Ship 1 plan path
-                    e.Graphics.DrawString(pathShip1Worm, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip1WormX, pathShip1WormY)
-                    e.Graphics.DrawString(pathShip1Sab, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip1SabX, pathShip1SabY)
+                    e.Graphics.DrawString(pathShip1Worm, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip1WormX, pathShip1WormY)
+                    e.Graphics.DrawString(pathShip1Sab, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip1SabX, pathShip1SabY)
                 End If
 
                 If pathShip2Worm <> "" AndAlso pathShip2Sab <> "" Then
                     'Ship 2 plan path
-                    e.Graphics.DrawString(pathShip2Worm, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip2WormX, pathShip2WormY)
-                    e.Graphics.DrawString(pathShip2Sab, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip2SabX, pathShip2SabY)
+                    e.Graphics.DrawString(pathShip2Worm, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip2WormX, pathShip2WormY)
+                    e.Graphics.DrawString(pathShip2Sab, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip2SabX, pathShip2SabY)
                 End If
 
                 'If ship 2 plan path is set
                 If pathShip2Worm2 <> "" Or pathShip2Sab2 <> "" Then
                     'Ship 2 plan path number
-                    e.Graphics.DrawString(pathShip2Num, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipNumX, pathShipNumY)
+                    e.Graphics.DrawString(pathShip2Num, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipNumX, pathShipNumY)
                     'Ship 2 plan path
-                    e.Graphics.DrawString(pathShip2Worm2, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipWormX, pathShipWormY)
-                    e.Graphics.DrawString(pathShip2Sab2, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipSabX, pathShipSabY)
+                    e.Graphics.DrawString(pathShip2Worm2, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipWormX, pathShipWormY)
+                    e.Graphics.DrawString(pathShip2Sab2, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipSabX, pathShipSabY)
                 End If
             End If
             '//////////////////////////////////////////////////////////////////////////////
@@ -244,45 +243,45 @@ Partial Public Class frmBattle1
             If ship1Path = "path4" Then
                 If pathShip1Worm <> "" AndAlso pathShip1Sab <> "" Then
                     'Ship 1 plan path
-                    e.Graphics.DrawString(pathShip1Worm, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip1WormX, pathShip1WormY)
-                    e.Graphics.DrawString(pathShip1Sab, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip1SabX, pathShip1SabY)
+                    e.Graphics.DrawString(pathShip1Worm, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip1WormX, pathShip1WormY)
+                    e.Graphics.DrawString(pathShip1Sab, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip1SabX, pathShip1SabY)
                 End If
 
                 If pathShip2Worm <> "" AndAlso pathShip2Sab <> "" Then
                     'Ship 2 plan path
-                    e.Graphics.DrawString(pathShip2Worm, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip2WormX, pathShip2WormY)
-                    e.Graphics.DrawString(pathShip2Sab, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip2SabX, pathShip2SabY)
+                    e.Graphics.DrawString(pathShip2Worm, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip2WormX, pathShip2WormY)
+                    e.Graphics.DrawString(pathShip2Sab, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip2SabX, pathShip2SabY)
                 End If
 
                 'If ship 1 plan path is set
                 If pathShip1Worm1 <> "" Or pathShip1Sab1 <> "" Then
                     'Ship 1 plan path number
-                    e.Graphics.DrawString(pathShip1Num, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipNumX, pathShipNumY)
+                    e.Graphics.DrawString(pathShip1Num, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipNumX, pathShipNumY)
                     'Ship 1 plan path
-                    e.Graphics.DrawString(pathShip1Worm1, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipWormX, pathShipWormY)
-                    e.Graphics.DrawString(pathShip1Sab1, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipSabX, pathShipSabY)
+                    e.Graphics.DrawString(pathShip1Worm1, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipWormX, pathShipWormY)
+                    e.Graphics.DrawString(pathShip1Sab1, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipSabX, pathShipSabY)
                 End If
                 '//////////////////////////////////////////////////////////////////////////////
             ElseIf ship2Path = "path4" Then
                 If pathShip1Worm <> "" AndAlso pathShip1Sab <> "" Then
                     'Ship 1 plan path
-                    e.Graphics.DrawString(pathShip1Worm, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip1WormX, pathShip1WormY)
-                    e.Graphics.DrawString(pathShip1Sab, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip1SabX, pathShip1SabY)
+                    e.Graphics.DrawString(pathShip1Worm, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip1WormX, pathShip1WormY)
+                    e.Graphics.DrawString(pathShip1Sab, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip1SabX, pathShip1SabY)
                 End If
 
                 If pathShip2Worm <> "" AndAlso pathShip2Sab <> "" Then
                     'Ship 2 plan path
-                    e.Graphics.DrawString(pathShip2Worm, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip2WormX, pathShip2WormY)
-                    e.Graphics.DrawString(pathShip2Sab, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip2SabX, pathShip2SabY)
+                    e.Graphics.DrawString(pathShip2Worm, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip2WormX, pathShip2WormY)
+                    e.Graphics.DrawString(pathShip2Sab, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip2SabX, pathShip2SabY)
                 End If
 
                 'If ship 2 plan path is set
                 If pathShip2Worm2 <> "" Or pathShip2Sab2 <> "" Then
                     'Ship 2 plan path number
-                    e.Graphics.DrawString(pathShip2Num, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipNumX, pathShipNumY)
+                    e.Graphics.DrawString(pathShip2Num, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipNumX, pathShipNumY)
                     'Ship 2 plan path
-                    e.Graphics.DrawString(pathShip2Worm2, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipWormX, pathShipWormY)
-                    e.Graphics.DrawString(pathShip2Sab2, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipSabX, pathShipSabY)
+                    e.Graphics.DrawString(pathShip2Worm2, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipWormX, pathShipWormY)
+                    e.Graphics.DrawString(pathShip2Sab2, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipSabX, pathShipSabY)
                 End If
             End If
             '//////////////////////////////////////////////////////////////////////////////
@@ -292,45 +291,45 @@ Partial Public Class frmBattle1
             If ship1Path = "path5" Then
                 If pathShip1Worm <> "" AndAlso pathShip1Sab <> "" Then
                     'Ship 1 plan path
-                    e.Graphics.DrawString(pathShip1Worm, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip1WormX, pathShip1WormY)
-                    e.Graphics.DrawString(pathShip1Sab, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip1SabX, pathShip1SabY)
+                    e.Graphics.DrawString(pathShip1Worm, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip1WormX, pathShip1WormY)
+                    e.Graphics.DrawString(pathShip1Sab, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip1SabX, pathShip1SabY)
                 End If
 
                 If pathShip2Worm <> "" AndAlso pathShip2Sab <> "" Then
                     'Ship 2 plan path
-                    e.Graphics.DrawString(pathShip2Worm, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip2WormX, pathShip2WormY)
-                    e.Graphics.DrawString(pathShip2Sab, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip2SabX, pathShip2SabY)
+                    e.Graphics.DrawString(pathShip2Worm, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip2WormX, pathShip2WormY)
+                    e.Graphics.DrawString(pathShip2Sab, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip2SabX, pathShip2SabY)
                 End If
 
                 'If ship 1 plan path is set
                 If pathShip1Worm1 <> "" Or pathShip1Sab1 <> "" Then
                     'Ship 1 plan path number
-                    e.Graphics.DrawString(pathShip1Num, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipNumX, pathShipNumY)
+                    e.Graphics.DrawString(pathShip1Num, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipNumX, pathShipNumY)
                     'Ship 1 plan path
-                    e.Graphics.DrawString(pathShip1Worm1, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipWormX, pathShipWormY)
-                    e.Graphics.DrawString(pathShip1Sab1, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipSabX, pathShipSabY)
+                    e.Graphics.DrawString(pathShip1Worm1, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipWormX, pathShipWormY)
+                    e.Graphics.DrawString(pathShip1Sab1, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipSabX, pathShipSabY)
                 End If
                 '//////////////////////////////////////////////////////////////////////////////
             ElseIf ship2Path = "path5" Then
                 If pathShip1Worm <> "" AndAlso pathShip1Sab <> "" Then
                     'Ship 1 plan path
-                    e.Graphics.DrawString(pathShip1Worm, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip1WormX, pathShip1WormY)
-                    e.Graphics.DrawString(pathShip1Sab, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip1SabX, pathShip1SabY)
+                    e.Graphics.DrawString(pathShip1Worm, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip1WormX, pathShip1WormY)
+                    e.Graphics.DrawString(pathShip1Sab, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip1SabX, pathShip1SabY)
                 End If
 
                 If pathShip2Worm <> "" AndAlso pathShip2Sab <> "" Then
                     'Ship 2 plan path
-                    e.Graphics.DrawString(pathShip2Worm, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip2WormX, pathShip2WormY)
-                    e.Graphics.DrawString(pathShip2Sab, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip2SabX, pathShip2SabY)
+                    e.Graphics.DrawString(pathShip2Worm, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip2WormX, pathShip2WormY)
+                    e.Graphics.DrawString(pathShip2Sab, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip2SabX, pathShip2SabY)
                 End If
 
                 'If ship 2 plan path is set
                 If pathShip2Worm2 <> "" Or pathShip2Sab2 <> "" Then
                     'Ship 2 plan path number
-                    e.Graphics.DrawString(pathShip2Num, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipNumX, pathShipNumY)
+                    e.Graphics.DrawString(pathShip2Num, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipNumX, pathShipNumY)
                     'Ship 2 plan path
-                    e.Graphics.DrawString(pathShip2Worm2, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipWormX, pathShipWormY)
-                    e.Graphics.DrawString(pathShip2Sab2, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipSabX, pathShipSabY)
+                    e.Graphics.DrawString(pathShip2Worm2, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipWormX, pathShipWormY)
+                    e.Graphics.DrawString(pathShip2Sab2, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipSabX, pathShipSabY)
                 End If
             End If
             '//////////////////////////////////////////////////////////////////////////////
@@ -340,45 +339,45 @@ Partial Public Class frmBattle1
             If ship1Path = "path6" Then
                 If pathShip1Worm <> "" AndAlso pathShip1Sab <> "" Then
                     'Ship 1 plan path
-                    e.Graphics.DrawString(pathShip1Worm, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip1WormX, pathShip1WormY)
-                    e.Graphics.DrawString(pathShip1Sab, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip1SabX, pathShip1SabY)
+                    e.Graphics.DrawString(pathShip1Worm, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip1WormX, pathShip1WormY)
+                    e.Graphics.DrawString(pathShip1Sab, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip1SabX, pathShip1SabY)
                 End If
 
                 If pathShip2Worm <> "" AndAlso pathShip2Sab <> "" Then
                     'Ship 2 plan path
-                    e.Graphics.DrawString(pathShip2Worm, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip2WormX, pathShip2WormY)
-                    e.Graphics.DrawString(pathShip2Sab, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip2SabX, pathShip2SabY)
+                    e.Graphics.DrawString(pathShip2Worm, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip2WormX, pathShip2WormY)
+                    e.Graphics.DrawString(pathShip2Sab, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip2SabX, pathShip2SabY)
                 End If
 
                 'If ship 1 plan path is set
                 If pathShip1Worm1 <> "" Or pathShip1Sab1 <> "" Then
                     'Ship 1 plan path number
-                    e.Graphics.DrawString(pathShip1Num, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipNumX, pathShipNumY)
+                    e.Graphics.DrawString(pathShip1Num, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipNumX, pathShipNumY)
                     'Ship 1 plan path
-                    e.Graphics.DrawString(pathShip1Worm1, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipWormX, pathShipWormY)
-                    e.Graphics.DrawString(pathShip1Sab1, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipSabX, pathShipSabY)
+                    e.Graphics.DrawString(pathShip1Worm1, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipWormX, pathShipWormY)
+                    e.Graphics.DrawString(pathShip1Sab1, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipSabX, pathShipSabY)
                 End If
                 '//////////////////////////////////////////////////////////////////////////////
             ElseIf ship2Path = "path6" Then
                 If pathShip1Worm <> "" AndAlso pathShip1Sab <> "" Then
                     'Ship 1 plan path
-                    e.Graphics.DrawString(pathShip1Worm, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip1WormX, pathShip1WormY)
-                    e.Graphics.DrawString(pathShip1Sab, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip1SabX, pathShip1SabY)
+                    e.Graphics.DrawString(pathShip1Worm, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip1WormX, pathShip1WormY)
+                    e.Graphics.DrawString(pathShip1Sab, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip1SabX, pathShip1SabY)
                 End If
 
                 If pathShip2Worm <> "" AndAlso pathShip2Sab <> "" Then
                     'Ship 2 plan path
-                    e.Graphics.DrawString(pathShip2Worm, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip2WormX, pathShip2WormY)
-                    e.Graphics.DrawString(pathShip2Sab, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip2SabX, pathShip2SabY)
+                    e.Graphics.DrawString(pathShip2Worm, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip2WormX, pathShip2WormY)
+                    e.Graphics.DrawString(pathShip2Sab, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip2SabX, pathShip2SabY)
                 End If
 
                 'If ship 2 plan path is set
                 If pathShip2Worm2 <> "" Or pathShip2Sab2 <> "" Then
                     'Ship 2 plan path number
-                    e.Graphics.DrawString(pathShip2Num, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipNumX, pathShipNumY)
+                    e.Graphics.DrawString(pathShip2Num, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipNumX, pathShipNumY)
                     'Ship 2 plan path
-                    e.Graphics.DrawString(pathShip2Worm2, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipWormX, pathShipWormY)
-                    e.Graphics.DrawString(pathShip2Sab2, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipSabX, pathShipSabY)
+                    e.Graphics.DrawString(pathShip2Worm2, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipWormX, pathShipWormY)
+                    e.Graphics.DrawString(pathShip2Sab2, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipSabX, pathShipSabY)
                 End If
             End If
             '//////////////////////////////////////////////////////////////////////////////
@@ -388,45 +387,45 @@ Partial Public Class frmBattle1
             If ship1Path = "path7" Then
                 If pathShip1Worm <> "" AndAlso pathShip1Sab <> "" Then
                     'Ship 1 plan path
-                    e.Graphics.DrawString(pathShip1Worm, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip1WormX, pathShip1WormY)
-                    e.Graphics.DrawString(pathShip1Sab, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip1SabX, pathShip1SabY)
+                    e.Graphics.DrawString(pathShip1Worm, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip1WormX, pathShip1WormY)
+                    e.Graphics.DrawString(pathShip1Sab, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip1SabX, pathShip1SabY)
                 End If
 
                 If pathShip2Worm <> "" AndAlso pathShip2Sab <> "" Then
                     'Ship 2 plan path
-                    e.Graphics.DrawString(pathShip2Worm, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip2WormX, pathShip2WormY)
-                    e.Graphics.DrawString(pathShip2Sab, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip2SabX, pathShip2SabY)
+                    e.Graphics.DrawString(pathShip2Worm, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip2WormX, pathShip2WormY)
+                    e.Graphics.DrawString(pathShip2Sab, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip2SabX, pathShip2SabY)
                 End If
 
                 'If ship 1 plan path is set
                 If pathShip1Worm1 <> "" Or pathShip1Sab1 <> "" Then
                     'Ship 1 plan path number
-                    e.Graphics.DrawString(pathShip1Num, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipNumX, pathShipNumY)
+                    e.Graphics.DrawString(pathShip1Num, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipNumX, pathShipNumY)
                     'Ship 1 plan path
-                    e.Graphics.DrawString(pathShip1Worm1, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipWormX, pathShipWormY)
-                    e.Graphics.DrawString(pathShip1Sab1, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipSabX, pathShipSabY)
+                    e.Graphics.DrawString(pathShip1Worm1, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipWormX, pathShipWormY)
+                    e.Graphics.DrawString(pathShip1Sab1, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipSabX, pathShipSabY)
                 End If
                 '//////////////////////////////////////////////////////////////////////////////
             ElseIf ship2Path = "path7" Then
                 If pathShip1Worm <> "" AndAlso pathShip1Sab <> "" Then
                     'Ship 1 plan path
-                    e.Graphics.DrawString(pathShip1Worm, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip1WormX, pathShip1WormY)
-                    e.Graphics.DrawString(pathShip1Sab, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip1SabX, pathShip1SabY)
+                    e.Graphics.DrawString(pathShip1Worm, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip1WormX, pathShip1WormY)
+                    e.Graphics.DrawString(pathShip1Sab, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip1SabX, pathShip1SabY)
                 End If
 
                 If pathShip2Worm <> "" AndAlso pathShip2Sab <> "" Then
                     'Ship 2 plan path
-                    e.Graphics.DrawString(pathShip2Worm, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip2WormX, pathShip2WormY)
-                    e.Graphics.DrawString(pathShip2Sab, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShip2SabX, pathShip2SabY)
+                    e.Graphics.DrawString(pathShip2Worm, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip2WormX, pathShip2WormY)
+                    e.Graphics.DrawString(pathShip2Sab, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShip2SabX, pathShip2SabY)
                 End If
 
                 'If ship 2 plan path is set
                 If pathShip2Worm2 <> "" Or pathShip2Sab2 <> "" Then
                     'Ship 2 plan path number
-                    e.Graphics.DrawString(pathShip2Num, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipNumX, pathShipNumY)
+                    e.Graphics.DrawString(pathShip2Num, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipNumX, pathShipNumY)
                     'Ship 2 plan path
-                    e.Graphics.DrawString(pathShip2Worm2, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipWormX, pathShipWormY)
-                    e.Graphics.DrawString(pathShip2Sab2, New Font("Arial", 8, Nothing), New SolidBrush(Color.White), pathShipSabX, pathShipSabY)
+                    e.Graphics.DrawString(pathShip2Worm2, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipWormX, pathShipWormY)
+                    e.Graphics.DrawString(pathShip2Sab2, New Font("Arial", 8, FontStyle.Regular), New SolidBrush(Color.White), pathShipSabX, pathShipSabY)
                 End If
             End If
             '//////////////////////////////////////////////////////////////////////////////

@@ -153,7 +153,7 @@ Partial Public Class frmResearch
         e.Graphics.FillRectangle(New SolidBrush(Color.MediumPurple), 0, 0, TabPage6.Width, TabPage6.Height)
 
         'Draw line between Signet 1 & Signet 2
-        e.Graphics.DrawLine(New Pen(Color.Black), (PictureBox1.Left + PictureBox1.Right) / 2, PictureBox1.Bottom, (PictureBox4.Left + PictureBox4.Right) / 2, PictureBox4.Top)
+        e.Graphics.DrawLine(New Pen(Color.Black), (PictureBox1.Left + PictureBox1.Right) \ 2, PictureBox1.Bottom, (PictureBox4.Left + PictureBox4.Right) \ 2, PictureBox4.Top)
 
     End Sub
 
@@ -165,16 +165,16 @@ Partial Public Class frmResearch
         e.Graphics.FillRectangle(New SolidBrush(Color.MediumPurple), 0, 0, TabPage7.Width, TabPage7.Height)
 
         'Draw line between Signet 1 & Signet 2
-        e.Graphics.DrawLine(New Pen(Color.Black), (PictureBox5.Left + PictureBox5.Right) / 2, PictureBox5.Bottom, (PictureBox8.Left + PictureBox8.Right) / 2, PictureBox8.Top)
+        e.Graphics.DrawLine(New Pen(Color.Black), (PictureBox5.Left + PictureBox5.Right) \ 2, PictureBox5.Bottom, (PictureBox8.Left + PictureBox8.Right) \ 2, PictureBox8.Top)
 
         'Draw line between Signet 2 & Signet 3
-        e.Graphics.DrawLine(New Pen(Color.Black), (PictureBox8.Left + PictureBox8.Right) / 2, PictureBox8.Bottom, (PictureBox9.Left + PictureBox9.Right) / 2, PictureBox9.Top)
+        e.Graphics.DrawLine(New Pen(Color.Black), (PictureBox8.Left + PictureBox8.Right) \ 2, PictureBox8.Bottom, (PictureBox9.Left + PictureBox9.Right) \ 2, PictureBox9.Top)
 
         'Draw line between Signet 2 & Signet 4
-        e.Graphics.DrawLine(New Pen(Color.Black), (PictureBox8.Left + PictureBox8.Right) / 2, PictureBox8.Bottom, (PictureBox10.Left + PictureBox10.Right) / 2, PictureBox10.Top)
+        e.Graphics.DrawLine(New Pen(Color.Black), (PictureBox8.Left + PictureBox8.Right) \ 2, PictureBox8.Bottom, (PictureBox10.Left + PictureBox10.Right) \ 2, PictureBox10.Top)
 
         'Draw line between Signet 4 & Signet 5
-        e.Graphics.DrawLine(New Pen(Color.Black), (PictureBox10.Left + PictureBox10.Right) / 2, PictureBox10.Bottom, (PictureBox11.Left + PictureBox11.Right) / 2, PictureBox11.Top)
+        e.Graphics.DrawLine(New Pen(Color.Black), (PictureBox10.Left + PictureBox10.Right) \ 2, PictureBox10.Bottom, (PictureBox11.Left + PictureBox11.Right) \ 2, PictureBox11.Top)
 
     End Sub
 
@@ -187,25 +187,25 @@ Partial Public Class frmResearch
         e.Graphics.FillRectangle(New SolidBrush(Color.MediumPurple), 0, 0, TabPage8.Width, TabPage8.Height)
 
         'Draw line between Cloak 1 & Cloak 2
-        e.Graphics.DrawLine(New Pen(Color.Black), (PictureBox12.Left + PictureBox12.Right) / 2, PictureBox12.Bottom, (PictureBox13.Left + PictureBox13.Right) / 2, PictureBox13.Top)
+        e.Graphics.DrawLine(New Pen(Color.Black), (PictureBox12.Left + PictureBox12.Right) \ 2, PictureBox12.Bottom, (PictureBox13.Left + PictureBox13.Right) \ 2, PictureBox13.Top)
 
         'Draw line between Cloak 1 & Cloak 3
-        e.Graphics.DrawLine(New Pen(Color.Black), (PictureBox12.Left + PictureBox12.Right) / 2, PictureBox12.Bottom, (PictureBox14.Left + PictureBox14.Right) / 2, PictureBox14.Top)
+        e.Graphics.DrawLine(New Pen(Color.Black), (PictureBox12.Left + PictureBox12.Right) \ 2, PictureBox12.Bottom, (PictureBox14.Left + PictureBox14.Right) \ 2, PictureBox14.Top)
 
         'Draw line between Cloak 2 & Cloak 4
-        e.Graphics.DrawLine(New Pen(Color.Black), (PictureBox13.Left + PictureBox13.Right) / 2, PictureBox13.Bottom, (PictureBox15.Left + PictureBox15.Right) / 2, PictureBox15.Top)
+        e.Graphics.DrawLine(New Pen(Color.Black), (PictureBox13.Left + PictureBox13.Right) \ 2, PictureBox13.Bottom, (PictureBox15.Left + PictureBox15.Right) \ 2, PictureBox15.Top)
 
         'Draw line between Cloak 3 & Cloak 4
-        e.Graphics.DrawLine(New Pen(Color.Black), (PictureBox14.Left + PictureBox14.Right) / 2, PictureBox14.Bottom, (PictureBox15.Left + PictureBox15.Right) / 2, PictureBox15.Top)
+        e.Graphics.DrawLine(New Pen(Color.Black), (PictureBox14.Left + PictureBox14.Right) \ 2, PictureBox14.Bottom, (PictureBox15.Left + PictureBox15.Right) \ 2, PictureBox15.Top)
 
         'Draw line between Cloak 4 & Cloak 6
-        e.Graphics.DrawLine(New Pen(Color.Black), (PictureBox15.Left + PictureBox15.Right) / 2, PictureBox15.Bottom, (PictureBox16.Left + PictureBox16.Right) / 2, PictureBox16.Top)
+        e.Graphics.DrawLine(New Pen(Color.Black), (PictureBox15.Left + PictureBox15.Right) \ 2, PictureBox15.Bottom, (PictureBox16.Left + PictureBox16.Right) \ 2, PictureBox16.Top)
 
         'Draw line between Cloak 6 & Cloak 7
-        e.Graphics.DrawLine(New Pen(Color.Black), (PictureBox16.Left + PictureBox16.Right) / 2, PictureBox16.Bottom, (PictureBox17.Left + PictureBox17.Right) / 2, PictureBox17.Top)
+        e.Graphics.DrawLine(New Pen(Color.Black), (PictureBox16.Left + PictureBox16.Right) \ 2, PictureBox16.Bottom, (PictureBox17.Left + PictureBox17.Right) \ 2, PictureBox17.Top)
 
         'Draw line between Cloak 6 & Cloak 8
-        e.Graphics.DrawLine(New Pen(Color.Black), (PictureBox16.Left + PictureBox16.Right) / 2, PictureBox16.Bottom, (PictureBox18.Left + PictureBox18.Right) / 2, PictureBox18.Top)
+        e.Graphics.DrawLine(New Pen(Color.Black), (PictureBox16.Left + PictureBox16.Right) \ 2, PictureBox16.Bottom, (PictureBox18.Left + PictureBox18.Right) \ 2, PictureBox18.Top)
 
     End Sub
 
@@ -214,7 +214,7 @@ Partial Public Class frmResearch
         e.Graphics.FillRectangle(New SolidBrush(Color.MediumPurple), 0, 0, TabPage9.Width, TabPage9.Height)
 
         'Draw line between AGSB 1 & AGSB 2
-        e.Graphics.DrawLine(New Pen(Color.Black), (PictureBox19.Left + PictureBox19.Right) / 2, PictureBox19.Bottom, (PictureBox22.Left + PictureBox22.Right) / 2, PictureBox22.Top)
+        e.Graphics.DrawLine(New Pen(Color.Black), (PictureBox19.Left + PictureBox19.Right) \ 2, PictureBox19.Bottom, (PictureBox22.Left + PictureBox22.Right) \ 2, PictureBox22.Top)
 
     End Sub
 
@@ -223,13 +223,13 @@ Partial Public Class frmResearch
         e.Graphics.FillRectangle(New SolidBrush(Color.MediumPurple), 0, 0, TabPage10.Width, TabPage10.Height)
 
         'Draw line between MT 1 & MT 2
-        e.Graphics.DrawLine(New Pen(Color.Black), (PictureBox23.Left + PictureBox23.Right) / 2, PictureBox23.Bottom, (PictureBox24.Left + PictureBox24.Right) / 2, PictureBox24.Top)
+        e.Graphics.DrawLine(New Pen(Color.Black), (PictureBox23.Left + PictureBox23.Right) \ 2, PictureBox23.Bottom, (PictureBox24.Left + PictureBox24.Right) \ 2, PictureBox24.Top)
 
         'Draw line between MT 2 & MT 3
-        e.Graphics.DrawLine(New Pen(Color.Black), (PictureBox24.Left + PictureBox24.Right) / 2, PictureBox24.Bottom, (PictureBox25.Left + PictureBox25.Right) / 2, PictureBox25.Top)
+        e.Graphics.DrawLine(New Pen(Color.Black), (PictureBox24.Left + PictureBox24.Right) \ 2, PictureBox24.Bottom, (PictureBox25.Left + PictureBox25.Right) \ 2, PictureBox25.Top)
 
         'Draw line between MT 2 & MT 4
-        e.Graphics.DrawLine(New Pen(Color.Black), (PictureBox24.Left + PictureBox24.Right) / 2, PictureBox24.Bottom, (PictureBox26.Left + PictureBox26.Right) / 2, PictureBox26.Top)
+        e.Graphics.DrawLine(New Pen(Color.Black), (PictureBox24.Left + PictureBox24.Right) \ 2, PictureBox24.Bottom, (PictureBox26.Left + PictureBox26.Right) \ 2, PictureBox26.Top)
 
     End Sub
 

@@ -43,6 +43,16 @@ Public Class frmStart
         Application.Run(splash)
     End Sub
 
+    ''' <summary>
+    ''' Closes the splash on its own thread. Safe to call again: splash is left Nothing, so this form
+    ''' paints itself again.
+    ''' </summary>
+    Public Sub CloseSplash()
+        Dim s As SplashForm = splash
+        splash = Nothing
+        If s IsNot Nothing AndAlso s.IsHandleCreated Then s.Invoke(New MethodInvoker(AddressOf s.Close))
+    End Sub
+
     Private WithEvents menu1 As System.Windows.Forms.MenuItem
     Private WithEvents menu2 As System.Windows.Forms.MenuItem
     Private WithEvents menu3 As System.Windows.Forms.MenuItem
