@@ -488,7 +488,8 @@ Partial Class frmAnnounce
         'frmAnnounce
         '
         Me.BackColor = System.Drawing.Color.Black
-        Me.ClientSize = New System.Drawing.Size(866, 647)
+        Me.ForeColor = System.Drawing.Color.White
+        Me.ClientSize = New System.Drawing.Size(240, 296)
         Me.Controls.Add(Me.pbBioFailed)
         Me.Controls.Add(Me.pbSabotage)
         Me.Controls.Add(Me.pbCaptured)

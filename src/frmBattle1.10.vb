@@ -87,6 +87,7 @@ Partial Public Class frmBattle1
     ''' fBattle1 and fIntel must be assigned before the form loads, because both are used here.
     ''' </summary>
     Private Sub frmBattle1_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+        assign_PlanetPlayerPaths()
 
         'Set each picture that is loaded to a picture position--------------------------------------------------
         picsPlanet(0) = fBattle1.path0

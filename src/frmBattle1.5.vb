@@ -1184,7 +1184,8 @@ Partial Public Class frmBattle1
         'frmBattle1
         '
         Me.BackColor = System.Drawing.Color.Black
-        Me.ClientSize = New System.Drawing.Size(626, 647)
+        Me.ForeColor = System.Drawing.Color.White
+        Me.ClientSize = New System.Drawing.Size(240, 296)
         Me.Controls.Add(Me.pbNuclear)
         Me.Controls.Add(Me.pGeneralInfo)
         Me.Controls.Add(Me.pCost)

@@ -605,7 +605,8 @@ Partial Class frmBattle2
         Me.path7.Location = New System.Drawing.Point(448, 264)
         Me.path7.Size = New System.Drawing.Size(24, 40)
         Me.BackColor = System.Drawing.Color.Black
-        Me.ClientSize = New System.Drawing.Size(634, 639)
+        Me.ForeColor = System.Drawing.Color.White
+        Me.ClientSize = New System.Drawing.Size(240, 296)
         Me.Controls.Add(Me.path7)
         Me.Controls.Add(Me.path6)
         Me.Controls.Add(Me.path0)

@@ -117,6 +117,7 @@ Partial Public Class frmHelp
         Me.Label3.Size = New System.Drawing.Size(100, 16)
         Me.Label3.Text = "Information"
         Me.BackColor = System.Drawing.Color.Black
+        Me.ForeColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(240, 279)
         Me.ControlBox = False
         Me.Controls.Add(Me.Label3)

@@ -121,7 +121,8 @@ Partial Public Class frmMessage
         'frmMessage
         '
         Me.BackColor = System.Drawing.Color.Black
-        Me.ClientSize = New System.Drawing.Size(538, 288)
+        Me.ForeColor = System.Drawing.Color.White
+        Me.ClientSize = New System.Drawing.Size(240, 296)
         Me.ControlBox = False
         Me.Controls.Add(Me.pnlDisplay)
         Me.Controls.Add(Me.pnlCompose)

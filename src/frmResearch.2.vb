@@ -809,7 +809,8 @@ Partial Public Class frmResearch
         'frmResearch
         '
         Me.BackColor = System.Drawing.Color.Black
-        Me.ClientSize = New System.Drawing.Size(570, 631)
+        Me.ForeColor = System.Drawing.Color.White
+        Me.ClientSize = New System.Drawing.Size(240, 296)
         Me.Controls.Add(Me.pAmount)
         Me.Controls.Add(Me.TextBox1)
         Me.Controls.Add(Me.Panel3)

@@ -208,7 +208,8 @@ Partial Class frmStart
         'frmStart
         '
         Me.BackColor = System.Drawing.Color.Black
-        Me.ClientSize = New System.Drawing.Size(554, 495)
+        Me.ForeColor = System.Drawing.Color.White
+        Me.ClientSize = New System.Drawing.Size(240, 296)
         Me.Controls.Add(Me.pIntel)
         Me.Controls.Add(Me.Panel1)
         Me.Text = "Start"

@@ -31,7 +31,11 @@ Public Class frmStart
 #End Region
 
     Shared Sub Main()
-        Application.Run(New frmStart)
+        ' The loop runs without a main form, since this form is also the intel report shown with
+        ' ShowDialog. The game ends through its own Application.Exit calls.
+        Dim start As New frmStart
+        start.Show()
+        Application.Run()
     End Sub
 
 
@@ -601,6 +605,14 @@ Public Class frmStart
         Me.cmdIntelYes.Visible = False
         Me.cmdIntelNo.Visible = False
 
+    End Sub
+    ''' <summary>
+    ''' Mono opens a form that was shown and hidden before disabled when it is then shown with
+    ''' ShowDialog, as this form is for every intel report; the report must take clicks.
+    ''' </summary>
+    Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
+        If Me.Modal Then Me.Enabled = True
+        MyBase.OnVisibleChanged(e)
     End Sub
     ''' <summary>
     ''' CloseSplash runs here too, not only at the end of the splash wait in Load.

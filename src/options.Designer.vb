@@ -678,7 +678,8 @@ Partial Public Class options
         'options
         '
         Me.BackColor = System.Drawing.Color.Black
-        Me.ClientSize = New System.Drawing.Size(554, 587)
+        Me.ForeColor = System.Drawing.Color.White
+        Me.ClientSize = New System.Drawing.Size(240, 296)
         Me.Controls.Add(Me.pGameOptions)
         Me.Controls.Add(Me.pChoosePlayer)
         Me.Controls.Add(Me.pPlayerName)
