@@ -521,9 +521,10 @@ NoMessage:
                                 Announceline3 = "Resource production reduced to " & Planet(num1).Resources
                                 ' Losses are shown only when the reduction is neither -1 nor 666
                                 ' or more. They are taken from the fourth and fifth characters of
-                                ' its decimal text. In other cases the line is blank.
+                                ' its decimal text padded to five digits: the troop and mech digits
+                                ' of a troops mission's 1TM value. In other cases the line is blank.
                                 If reduction < 666 And reduction <> -1 Then
-                                    mtstring = CType(reduction, String)
+                                    mtstring = CType(reduction, String).PadLeft(5, "0"c)
                                     troopnum = mtstring.Substring(3, 1)
                                     mechnum = mtstring.Substring(4, 1)
                                     Announceline4 = "Troop Losses: " & troopnum.ToString & "  " & "Mechs Destroyed: " & mechnum.ToString
@@ -534,7 +535,7 @@ NoMessage:
                                 Announceline2 = "have destroyed all advanced production facilities!"
                                 Announceline3 = "Resource production reduced to " & Planet(num1).Resources
                                 If reduction < 666 And reduction <> -1 Then
-                                    mtstring = CType(reduction, String)
+                                    mtstring = CType(reduction, String).PadLeft(5, "0"c)
                                     troopnum = mtstring.Substring(3, 1)
                                     mechnum = mtstring.Substring(4, 1)
                                     Announceline4 = "Troop Losses: " & troopnum.ToString & "  " & "Mechs Destroyed: " & mechnum.ToString
@@ -545,7 +546,7 @@ NoMessage:
                                 Announceline2 = "have destroyed their AquaFarming facility!"
                                 Announceline3 = "Resource production reduced to " & Planet(num1).Resources
                                 If reduction < 666 And reduction <> -1 Then
-                                    mtstring = CType(reduction, String)
+                                    mtstring = CType(reduction, String).PadLeft(5, "0"c)
                                     troopnum = mtstring.Substring(3, 1)
                                     mechnum = mtstring.Substring(4, 1)
                                     Announceline4 = "Troop Losses: " & troopnum.ToString & "  " & "Mechs Destroyed: " & mechnum.ToString
@@ -555,7 +556,7 @@ NoMessage:
                             Else
                                 Announceline2 = "have breached the security perimeter!"
                                 If reduction < 666 And reduction <> -1 Then
-                                    mtstring = CType(reduction, String)
+                                    mtstring = CType(reduction, String).PadLeft(5, "0"c)
                                     troopnum = mtstring.Substring(3, 1)
                                     mechnum = mtstring.Substring(4, 1)
                                     Announceline3 = "Troop Losses: " & troopnum.ToString

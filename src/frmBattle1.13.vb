@@ -10,7 +10,7 @@ Partial Public Class frmBattle1
 
     ' Ion Beam Zone
 
-    Private Sub cmdLaunch2_Click() Handles cmdLaunch2.Click
+    Private Sub cmdLaunch2_Click()
 
         Dim planetdistance As Integer
         Dim x1 As Integer, x2 As Integer
@@ -62,7 +62,7 @@ Partial Public Class frmBattle1
 
         ' The launch window runs from radiusmin to radiusmax in game units. With WarpPosition 2
         ' and no upgrades that is 400 to 700. With UltraWarp it is 400 to 1050.
-        If Ships(Player(Current).Ship1).HaveWormholeGenerator Then
+        If Ships(Player(Current).Ship2).HaveWormholeGenerator Then
             radiusmin = 0
             radiusmax = 10000 'No range restrictions for Wormhole Generator
         ElseIf Player(Current).ProbabilityResearched Then
@@ -483,7 +483,7 @@ Partial Public Class frmBattle1
     ''' Ion beam aiming follows the bio rocket rules but uses InBeamRange, BeamDistance and the Long
     ''' Beam radius. Aiming is refused while a bio rocket is being aimed.
     ''' </summary>
-    Private Sub pbLaunchIon_Click() Handles pbLaunchIon.Click
+    Private Sub pbLaunchIon_Click()
 
         Dim x1 As Integer, x2 As Integer
         Dim y1 As Integer, y2 As Integer

@@ -359,7 +359,7 @@ Partial Public Class frmBattle1
         End If
     End Sub
 
-    Private Sub pbScan_Click() Handles pbScan.Click
+    Private Sub pbScan_Click()
 
         Dim x1, y1 As Integer
         Dim h, k As Integer
@@ -479,6 +479,10 @@ Partial Public Class frmBattle1
                 lhsbValue.Text = hsbCost.Value
                 txtTotal.Text = hsbCost.Value
                 hsbCost.Maximum = 2
+                pCost.BringToFront()
+                pCost.Visible = True
+                pCost.Left = 10
+                pCost.Top = 10
             Else
                 PlaySound(GetPath() & "\Quiet.wav")
                 MessageBox.Show("Insufficient resources", "Transaction Denied", MessageBoxButtons.OK, _

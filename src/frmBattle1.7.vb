@@ -10,7 +10,7 @@ Partial Public Class frmBattle1
 
     Sub AttackAliens(ByVal Index As Integer)
 
-        Dim Damage As Integer
+        Dim Damage As Double
         Dim NumGuns As Integer
         Dim NumTroops As Integer
         Dim NumAssaultTroops As Integer
@@ -34,13 +34,13 @@ Partial Public Class frmBattle1
             If NumTroops > 0 And DefenceStrength > 0 Then
                 ' Next(1, 5) returns 1 to 4; the upper bound is exclusive.
                 Damage = rand.Next(1, 5)
-                Damage = CInt(Damage / 10.0)
+                Damage = Damage / 10.0
                 NumTroops = NumTroops - (NumTroops * Damage)
                 TroopLosses = Damage * 100
             End If
             If NumAssaultTroops > 0 And DefenceStrength > 0 Then
                 Damage = rand.Next(1, 4)
-                Damage = CInt(Damage / 10.0)
+                Damage = Damage / 10.0
                 NumAssaultTroops = NumAssaultTroops - (NumAssaultTroops * Damage)
                 AssaultLosses = Damage * 100
             End If
@@ -48,11 +48,11 @@ Partial Public Class frmBattle1
             Planet(Index).Troops = NumTroops
             Planet(Index).AssaultTroops = NumAssaultTroops
 
+            Planet(Index).Owner = Current
             ActivePlanet = Index
             pbMain_Click()
 
             MessageBox.Show(strPlayers(Current) & "'s ship succesfully landed on alien planet :" & Planet(Index).Name, "Ship Landed")
-            Planet(Index).Owner = Current
             SetCombatStrength(Index)
             UpdatePlayerStats()
             ClearPanel()
@@ -65,14 +65,14 @@ Partial Public Class frmBattle1
 
             If Planet(Index).Troops > 0 Then
                 Damage = rand.Next(1, 5)
-                Damage = CInt(Damage / 10.0)
+                Damage = Damage / 10.0
                 NumGuns = NumGuns - (NumGuns * Damage)
                 TroopLosses = Damage * 100
                 Planet(Index).Troops = NumGuns
             End If
             If Planet(Index).AssaultTroops > 0 Then
                 Damage = rand.Next(1, 5)
-                Damage = CInt(Damage / 10.0)
+                Damage = Damage / 10.0
                 TroopDamage = TroopDamage - (TroopDamage * Damage)
                 AssaultLosses = Damage * 100
                 Planet(Index).AssaultTroops = TroopDamage

@@ -405,6 +405,8 @@ Partial Public Class frmBattle1
             If Ship1Pos = 8 AndAlso Warp8WarningGiven = False Then
                 Warp8WarningGiven = True
                 PlaySound(GetPath() & "\disintegrate.wav")
+                NumPlanets1 = 0
+                NumPlanets2 = 0
                 LostInSpace()
                 ' NumPlanets1 and NumPlanets2 are read right after LostInSpace; a count of 0
                 ' destroys that ship by reinitializing it.
@@ -549,6 +551,8 @@ Partial Public Class frmBattle1
                     If Ship1Pos = 8 AndAlso Warp8WarningGiven = False Then
                         Warp8WarningGiven = True
                         PlaySound(GetPath() & "\disintegrate.wav")
+                        NumPlanets1 = 0
+                        NumPlanets2 = 0
                         LostInSpace()
                         If NumPlanets1 = 0 Then
                             PlaySound(GetPath() & "\warning.wav")

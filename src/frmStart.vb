@@ -608,10 +608,14 @@ Public Class frmStart
     End Sub
     ''' <summary>
     ''' Mono opens a form that was shown and hidden before disabled when it is then shown with
-    ''' ShowDialog, as this form is for every intel report; the report must take clicks.
+    ''' ShowDialog, as this form is for every intel report, and leaves it under the battle form,
+    ''' which was created after it; the report must take clicks.
     ''' </summary>
     Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
-        If Me.Modal Then Me.Enabled = True
+        If Me.Modal Then
+            Me.Enabled = True
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.BringToFront))
+        End If
         MyBase.OnVisibleChanged(e)
     End Sub
     ''' <summary>
