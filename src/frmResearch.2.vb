@@ -138,6 +138,7 @@ Partial Public Class frmResearch
         Me.TabControl1.Controls.Add(Me.TabPage5)
         Me.TabControl1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
         Me.TabControl1.SelectedIndex = 0
+        Me.TabControl1.ForeColor = System.Drawing.Color.Black
         Me.TabControl1.Size = New System.Drawing.Size(224, 252)
         '
         'TabPage1
@@ -475,6 +476,7 @@ Partial Public Class frmResearch
         Me.TabControl2.Controls.Add(Me.TabPage10)
         Me.TabControl2.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
         Me.TabControl2.SelectedIndex = 0
+        Me.TabControl2.ForeColor = System.Drawing.Color.Black
         Me.TabControl2.Size = New System.Drawing.Size(224, 252)
         '
         'TabPage6

@@ -1,5 +1,6 @@
 ''' <summary>
-''' Puts the shared game state where frmStart's Load leaves it on a fresh start.
+''' Puts the shared game state where frmStart's Load leaves it on a fresh start, and starts
+''' games as the player does.
 ''' </summary>
 Module GameState
     Sub FreshGame()
@@ -13,5 +14,39 @@ Module GameState
             ReInitializeShip(i)
         Next
         InitializePlanets()
+    End Sub
+
+    ''' <summary>
+    ''' Opens the setup wizard from a fresh start screen, as its Play does.
+    ''' </summary>
+    Function OpenWizard() As options
+        FreshGame()
+        Sound = True
+        Dim wizard As New options(New frmStart())
+        wizard.cbLoad()
+        wizard.Show()
+        Return wizard
+    End Function
+
+    ''' <summary>
+    ''' Clicks through the wizard with its defaults (Player1 in the north west against the Klang,
+    ''' Spiral galaxy) and returns the focused battle screen.
+    ''' </summary>
+    Function NewBattle() As frmBattle1
+        Dim wizard As options = OpenWizard()
+        wizard.cmdSave1.PerformClick()
+        wizard.cmdSave2.PerformClick()
+        wizard.cmdStart.PerformClick()
+        Focus(wizard.fbattle)
+        Return wizard.fbattle
+    End Function
+
+    ''' <summary>
+    ''' Closes every form the test opened.
+    ''' </summary>
+    Sub CloseAll()
+        For Each f As Form In New ArrayList(Application.OpenForms)
+            f.Dispose()
+        Next
     End Sub
 End Module

@@ -1,24 +1,16 @@
 <TestFixture>
 Public Class NewGameTests
 
-    Private start As frmStart
     Private wizard As options
 
     <SetUp>
     Public Sub SetUp()
-        FreshGame()
-        Sound = True
-        start = New frmStart()
-        wizard = New options(start)
-        wizard.cbLoad()
-        wizard.Show()
+        wizard = OpenWizard()
     End Sub
 
     <TearDown>
     Public Sub TearDown()
-        For Each f As Form In New ArrayList(Application.OpenForms)
-            f.Dispose()
-        Next
+        CloseAll()
     End Sub
 
     Private Sub StartNewGame(ByVal homeName As String, ByVal galaxy As Integer, ByVal ai As String)
@@ -28,7 +20,6 @@ Public Class NewGameTests
         wizard.cbGalaxy.SelectedIndex = galaxy
         wizard.cbAI.SelectedItem = ai
         wizard.cmdStart.PerformClick()
-        Application.DoEvents()
     End Sub
 
     <Test>

@@ -1,0 +1,159 @@
+<TestFixture>
+Public Class BattleTests
+
+    Private battle As frmBattle1
+
+    <SetUp>
+    Public Sub SetUp()
+        battle = NewBattle()
+    End Sub
+
+    <TearDown>
+    Public Sub TearDown()
+        CloseAll()
+    End Sub
+
+    Private Function Shown(Of T As Form)() As T
+        For Each f As Form In Application.OpenForms
+            If TypeOf f Is T AndAlso f.Visible Then Return CType(f, T)
+        Next
+        Return Nothing
+    End Function
+
+    Private Function PlanetPicture(ByVal index As Integer) As Control
+        Return CType(GetType(frmBattle1).GetProperty("P" & index, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(battle), Control)
+    End Function
+
+    Private Sub LaunchShip1(ByVal troops As Integer)
+        ClickOn(battle.pbLaunch)
+        Dim launch As frmBattle2 = Shown(Of frmBattle2)()
+        launch.cmdShips1.PerformClick()
+        launch.hsbTroops.Value = troops
+        launch.cmdLaunch.PerformClick()
+        Focus(battle)
+    End Sub
+
+    Private Function EndTurn() As List(Of String)
+        Return MessagesDuring(Sub() battle.cmdSaveTurn.PerformClick(), DialogResult.Yes)
+    End Function
+
+    <Test>
+    Public Sub TroopsAreBoughtThroughTheCostPanel()
+        ClickOn(battle.pbTroopUpgrade)
+        Assert.That(battle.pCost.Location, [Is].EqualTo(New Point(10, 10)))
+        battle.hsbCost.Value = 3
+        battle.cmdCostOK.PerformClick()
+        Assert.That(New Object() {Planet(0).Troops, Player(0).NumTroops, Player(0).NumResources}, [Is].EqualTo(New Object() {18, 18, 17}))
+    End Sub
+
+    <Test>
+    Public Sub PlanetaryShieldIsRefusedOrOffered()
+        Dim said As List(Of String) = MessagesDuring(Sub() ClickOn(battle.pbShieldUpgrade))
+        Player(0).ShieldResearched = True
+        Player(0).NumResources = 10
+        said.AddRange(MessagesDuring(Sub() ClickOn(battle.pbShieldUpgrade)))
+        Assert.That(said, [Is].EqualTo(New String() {"You do not have this technology", "Insufficient resources"}))
+        Player(0).NumResources = 20
+        ClickOn(battle.pbShieldUpgrade)
+        Assert.That(New Object() {battle.labItem.Text, battle.pCost.Visible, battle.pCost.Location}, [Is].EqualTo(New Object() {"Planetary Shield", True, New Point(10, 10)}))
+        Planet(0).HaveShields = True
+        Assert.That(MessagesDuring(Sub() ClickOn(battle.pbShieldUpgrade)), [Is].EqualTo(New String() {"This planet is already protected by a planetary shield"}))
+    End Sub
+
+    <Test>
+    Public Sub LaunchedShipClaimsAFreePlanetInRange()
+        LaunchShip1(5)
+        Assert.That(New Object() {Ships(0).Launched, Ships(0).Troops, Ships(0).WarpPosition, battle.Visible}, [Is].EqualTo(New Object() {True, 5, 1, True}))
+        battle.cmdLaunch1.PerformClick()
+        Assert.That(ReadyToLand1, [Is].True)
+        Dim target As Integer = Array.FindIndex(Planet, Function(p) p.InRange AndAlso p.Owner = Neutral)
+        Dim said As List(Of String) = MessagesDuring(Sub() ClickOn(PlanetPicture(target)), DialogResult.Yes)
+        Assert.That(said, [Is].EqualTo(New String() {"Do you want to land here?", "Landing successful", "New Planet: Your forces have established a new outpost on " & Planet(target).Name & "."}).Or.EqualTo(New String() {"Do you want to land here?", "New Planet: Your forces have established a new outpost on " & Planet(target).Name & "."}))
+        Assert.That(New Object() {Planet(target).Owner, Planet(target).Troops, Ships(0).Launched}, [Is].EqualTo(New Object() {0, 5, False}))
+    End Sub
+
+    <Test>
+    Public Sub OneClickTurnsShip2LandingModeOnWithItsWormholeRange()
+        Ships(1).Launched = True
+        Ships(1).WarpPosition = 1
+        Ships(1).HaveWormholeGenerator = True
+        battle.cmdLaunch2.Enabled = True
+        battle.cmdLaunch2.PerformClick()
+        Assert.That(ReadyToLand2, [Is].True)
+        Assert.That(Planet(40).InRange, [Is].True, "a wormhole reaches across the galaxy")
+    End Sub
+
+    <Test>
+    Public Sub OneClickTurnsTheScannerOnAndAnotherOff()
+        Planet(0).HaveScanner = True
+        ClickOn(PlanetPicture(0))
+        ClickOn(battle.pbScan)
+        Assert.That(New Object() {ScannerOn, Planet(1).InScannerRange}, [Is].EqualTo(New Object() {True, True}))
+        ClickOn(battle.pbScan)
+        Assert.That(ScannerOn, [Is].False)
+    End Sub
+
+    <Test>
+    Public Sub OneClickAimsTheIonBeam()
+        Player(0).BeamResearched = True
+        Player(0).NumResources = 30
+        ClickOn(PlanetPicture(0))
+        Dim said As List(Of String) = MessagesDuring(Sub() ClickOn(battle.pbLaunchIon))
+        Assert.That(BeamOn, [Is].True, String.Join(" | ", said))
+    End Sub
+
+    <Test>
+    Public Sub CapturingAnAlienPlanetCostsTroopsAndOpensIt()
+        Planet(40).Troops = 5
+        SetCombatStrength(40)
+        LaunchShip1(12)
+        Ships(0).HaveWormholeGenerator = True
+        battle.cmdLaunch1.PerformClick()
+        Dim said As List(Of String) = MessagesDuring(Sub() ClickOn(PlanetPicture(40)), DialogResult.Yes)
+        Assert.That(said(1), [Does].StartWith("Player1's ship succesfully landed on alien planet"))
+        Assert.That(Planet(40).Owner, [Is].EqualTo(0))
+        Assert.That(Planet(40).Troops, [Is].InRange(7, 11), "losses of 10 to 40 percent")
+        Assert.That(TroopLosses, [Is].InRange(10, 40))
+        Assert.That(Shown(Of frmBattle2)(), [Is].Not.Null, "the captured planet opens")
+    End Sub
+
+    <Test>
+    Public Sub EndTurnMovesShipsPlaysTheKlangAndCountsTheTurn()
+        LaunchShip1(5)
+        Dim said As List(Of String) = EndTurn()
+        Assert.That(said, [Has].Member("Klangs are making their move"))
+        Assert.That(New Object() {TurnNumber, Current, Ships(0).WarpPosition}, [Is].EqualTo(New Object() {2, 0, 2}))
+    End Sub
+
+    <Test>
+    Public Sub SabotageReportGivesTheLossesAndClears()
+        Planet(0).Sabotaged = True
+        Planet(0).SabotageReduction = 121
+        Dim said As List(Of String) = EndTurn()
+        Assert.That(said, [Has].Some.EndsWith("have breached the security perimeter! Troop Losses: 2 Mechs Destroyed: 1"))
+        Assert.That(New Object() {Planet(0).Sabotaged, Planet(0).SabotageReduction}, [Is].EqualTo(New Object() {False, 0}))
+    End Sub
+
+    <Test>
+    Public Sub ResearchIsPaidForAndAnnouncedWhenDone()
+        battle.cmdResearch.PerformClick()
+        Dim lab As frmResearch = Shown(Of frmResearch)()
+        ClickOn(lab.rbMissileBase1Research)
+        lab.hsbAmount.Value = 1
+        lab.cmdResearch.PerformClick()
+        Assert.That(New Object() {Player(0).NumResources, Player(0).Missile1ResearchDone > TurnNumber}, [Is].EqualTo(New Object() {10, True}))
+        lab.cmdBackResearch.PerformClick()
+        Assert.That(battle.Visible, [Is].True)
+        Player(0).Missile1ResearchDone = 2
+        Dim said As List(Of String) = EndTurn()
+        Assert.That(Player(0).Missile1Researched, [Is].True, String.Join(" | ", said))
+    End Sub
+
+    <Test>
+    Public Sub DemoEndsAfterRoundThirteen()
+        TurnNumber = 13
+        EndTurn()
+        Assert.That(battle.Visible, [Is].False)
+        Assert.That(Shown(Of frmEND)(), [Is].Not.Null)
+    End Sub
+End Class
