@@ -26,10 +26,19 @@ Public Class frmAnnounce
     Public TechStarsDrawn As Boolean
 
     ''' <summary>
+    ''' The win and loss panels show this form modeless and hide it again; Mono then opens it
+    ''' disabled when ShowTechDone or ShowAnnounce shows it with ShowDialog.
+    ''' </summary>
+    Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
+        If Me.Modal Then Me.Enabled = True
+        MyBase.OnVisibleChanged(e)
+    End Sub
+
+    ''' <summary>
     ''' Activated runs on every activation, not only the first. Repeating the panel steps and
     ''' WinnerAlien is harmless because each step sets a fixed value. These steps run after
-    ''' ShowTechDone or ShowAnnounce has raised its own panel, so a leftover Announce of Loss, Win
-    ''' or WinAlien would bring the win or loss panel over it.
+    ''' ShowTechDone or ShowAnnounce has raised its own panel, so Continue and the loss panel's OK
+    ''' clear Announce; a leftover Loss, Win or WinAlien would bring its panel over them.
     ''' </summary>
     Private Sub frmBattle2_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         Select Case Announce
@@ -129,7 +138,9 @@ Public Class frmAnnounce
         ' ContinueAfterWin.
         ContinueAfterWin = True
         Non_Activate = "SameBattle"
-        Me.Close()
+        Announce = ""
+        fParentAnnounce.Show()
+        Me.Hide()
     End Sub
 
     Private Sub cmdEnd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEnd.Click
@@ -158,7 +169,9 @@ Public Class frmAnnounce
 
     Private Sub cmdLossOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLossOK.Click
         Non_Activate = "SameBattle"
-        Me.Close()
+        Announce = ""
+        fParentAnnounce.Show()
+        Me.Hide()
     End Sub
 
     Private Sub cmdAnnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAnnOK.Click
