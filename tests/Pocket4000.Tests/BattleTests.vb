@@ -24,11 +24,12 @@ Public Class BattleTests
         Return CType(GetType(frmBattle1).GetProperty("P" & index, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(battle), Control)
     End Function
 
-    Private Sub LaunchShip1(ByVal troops As Integer)
+    Private Sub LaunchShip1(ByVal troops As Integer, Optional ByVal sabotage As Boolean = False)
         ClickOn(battle.pbLaunch)
         Dim launch As frmBattle2 = Shown(Of frmBattle2)()
         launch.cmdShips1.PerformClick()
         launch.hsbTroops.Value = troops
+        launch.cbSabotage.Checked = sabotage
         launch.cmdLaunch.PerformClick()
         Focus(battle)
     End Sub
@@ -115,6 +116,35 @@ Public Class BattleTests
         Assert.That(Planet(40).Troops, [Is].InRange(7, 11), "losses of 10 to 40 percent")
         Assert.That(TroopLosses, [Is].InRange(10, 40))
         Assert.That(Shown(Of frmBattle2)(), [Is].Not.Null, "the captured planet opens")
+    End Sub
+
+    <Test>
+    Public Sub SabotageShipOffersTargetsAndReportsTheResult()
+        LaunchShip1(5, sabotage:=True)
+        Ships(0).HaveWormholeGenerator = True
+        battle.cmdLaunch1.PerformClick()
+        Dim said As List(Of String) = MessagesDuring(Sub() ClickOn(PlanetPicture(40)), DialogResult.Yes)
+        Assert.That(said(0), [Is].EqualTo("Do you want to land here?"))
+        Assert.That(said, [Has].Some.StartsWith("Select Target:"))
+        Assert.That(said(said.Count - 1), [Does].StartWith("Sabotage Mission: "))
+        Assert.That(New Object() {Ships(0).Launched, Planet(40).Owner}, [Is].EqualTo(New Object() {False, Klang}))
+    End Sub
+
+    <Test>
+    Public Sub BioRocketIsAimedPaidForAndContaminatesOnArrival()
+        Player(0).BioRocketResearched = True
+        Player(0).NumResources = 50
+        ClickOn(PlanetPicture(0))
+        MessagesDuring(Sub() ClickOn(battle.pbBioRocket))
+        Assert.That(BioRocketOn, [Is].True)
+        Dim target As Integer = Array.FindIndex(Planet, Function(p) p.InBioRange)
+        Dim said As List(Of String) = MessagesDuring(Sub() ClickOn(PlanetPicture(target)), DialogResult.Yes)
+        Assert.That(said(0), [Is].EqualTo("Target this planet?"))
+        Assert.That(New Object() {Player(0).NumResources, Planet(target).BioRocketETA > TurnNumber}, [Is].EqualTo(New Object() {20, True}))
+        Do While TurnNumber < Planet(target).BioRocketETA
+            EndTurn()
+        Loop
+        Assert.That(Planet(target).Contaminated, [Is].True)
     End Sub
 
     <Test>
