@@ -13,17 +13,6 @@ Public Class BattleTests
         CloseAll()
     End Sub
 
-    Private Function Shown(Of T As Form)() As T
-        For Each f As Form In Application.OpenForms
-            If TypeOf f Is T AndAlso f.Visible Then Return CType(f, T)
-        Next
-        Return Nothing
-    End Function
-
-    Private Function PlanetPicture(ByVal index As Integer) As Control
-        Return CType(GetType(frmBattle1).GetProperty("P" & index, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(battle), Control)
-    End Function
-
     Private Sub LaunchShip1(ByVal troops As Integer, Optional ByVal sabotage As Boolean = False)
         ClickOn(battle.pbLaunch)
         Dim launch As frmBattle2 = Shown(Of frmBattle2)()
@@ -33,6 +22,16 @@ Public Class BattleTests
         launch.cmdLaunch.PerformClick()
         Focus(battle)
     End Sub
+
+    ''' <summary>
+    ''' Launches ship 1, gives it a wormhole and lands it on the Klang home planet, answering Yes.
+    ''' </summary>
+    Private Function LandShip1OnKlang(ByVal troops As Integer, Optional ByVal sabotage As Boolean = False) As List(Of String)
+        LaunchShip1(troops, sabotage)
+        Ships(0).HaveWormholeGenerator = True
+        battle.cmdLaunch1.PerformClick()
+        Return MessagesDuring(Sub() ClickOn(PlanetPicture(battle, 40)), DialogResult.Yes)
+    End Function
 
     Private Function EndTurn() As List(Of String)
         Return MessagesDuring(Sub() battle.cmdSaveTurn.PerformClick(), DialogResult.Yes)
@@ -68,7 +67,7 @@ Public Class BattleTests
         battle.cmdLaunch1.PerformClick()
         Assert.That(ReadyToLand1, [Is].True)
         Dim target As Integer = Array.FindIndex(Planet, Function(p) p.InRange AndAlso p.Owner = Neutral)
-        Dim said As List(Of String) = MessagesDuring(Sub() ClickOn(PlanetPicture(target)), DialogResult.Yes)
+        Dim said As List(Of String) = MessagesDuring(Sub() ClickOn(PlanetPicture(battle, target)), DialogResult.Yes)
         Assert.That(said, [Is].EqualTo(New String() {"Do you want to land here?", "Landing successful", "New Planet: Your forces have established a new outpost on " & Planet(target).Name & "."}).Or.EqualTo(New String() {"Do you want to land here?", "New Planet: Your forces have established a new outpost on " & Planet(target).Name & "."}))
         Assert.That(New Object() {Planet(target).Owner, Planet(target).Troops, Ships(0).Launched}, [Is].EqualTo(New Object() {0, 5, False}))
     End Sub
@@ -87,7 +86,7 @@ Public Class BattleTests
     <Test>
     Public Sub OneClickTurnsTheScannerOnAndAnotherOff()
         Planet(0).HaveScanner = True
-        ClickOn(PlanetPicture(0))
+        ClickOn(PlanetPicture(battle, 0))
         ClickOn(battle.pbScan)
         Assert.That(New Object() {ScannerOn, Planet(1).InScannerRange}, [Is].EqualTo(New Object() {True, True}))
         ClickOn(battle.pbScan)
@@ -98,7 +97,7 @@ Public Class BattleTests
     Public Sub OneClickAimsTheIonBeam()
         Player(0).BeamResearched = True
         Player(0).NumResources = 30
-        ClickOn(PlanetPicture(0))
+        ClickOn(PlanetPicture(battle, 0))
         Dim said As List(Of String) = MessagesDuring(Sub() ClickOn(battle.pbLaunchIon))
         Assert.That(BeamOn, [Is].True, String.Join(" | ", said))
     End Sub
@@ -107,10 +106,7 @@ Public Class BattleTests
     Public Sub CapturingAnAlienPlanetCostsTroopsAndOpensIt()
         Planet(40).Troops = 5
         SetCombatStrength(40)
-        LaunchShip1(12)
-        Ships(0).HaveWormholeGenerator = True
-        battle.cmdLaunch1.PerformClick()
-        Dim said As List(Of String) = MessagesDuring(Sub() ClickOn(PlanetPicture(40)), DialogResult.Yes)
+        Dim said As List(Of String) = LandShip1OnKlang(12)
         Assert.That(said(1), [Does].StartWith("Player1's ship succesfully landed on alien planet"))
         Assert.That(Planet(40).Owner, [Is].EqualTo(0))
         Assert.That(Planet(40).Troops, [Is].InRange(7, 11), "losses of 10 to 40 percent")
@@ -120,10 +116,7 @@ Public Class BattleTests
 
     <Test>
     Public Sub SabotageShipOffersTargetsAndReportsTheResult()
-        LaunchShip1(5, sabotage:=True)
-        Ships(0).HaveWormholeGenerator = True
-        battle.cmdLaunch1.PerformClick()
-        Dim said As List(Of String) = MessagesDuring(Sub() ClickOn(PlanetPicture(40)), DialogResult.Yes)
+        Dim said As List(Of String) = LandShip1OnKlang(5, sabotage:=True)
         Assert.That(said(0), [Is].EqualTo("Do you want to land here?"))
         Assert.That(said, [Has].Some.StartsWith("Select Target:"))
         Assert.That(said(said.Count - 1), [Does].StartWith("Sabotage Mission: "))
@@ -134,11 +127,11 @@ Public Class BattleTests
     Public Sub BioRocketIsAimedPaidForAndContaminatesOnArrival()
         Player(0).BioRocketResearched = True
         Player(0).NumResources = 50
-        ClickOn(PlanetPicture(0))
+        ClickOn(PlanetPicture(battle, 0))
         MessagesDuring(Sub() ClickOn(battle.pbBioRocket))
         Assert.That(BioRocketOn, [Is].True)
         Dim target As Integer = Array.FindIndex(Planet, Function(p) p.InBioRange)
-        Dim said As List(Of String) = MessagesDuring(Sub() ClickOn(PlanetPicture(target)), DialogResult.Yes)
+        Dim said As List(Of String) = MessagesDuring(Sub() ClickOn(PlanetPicture(battle, target)), DialogResult.Yes)
         Assert.That(said(0), [Is].EqualTo("Target this planet?"))
         Assert.That(New Object() {Player(0).NumResources, Planet(target).BioRocketETA > TurnNumber}, [Is].EqualTo(New Object() {20, True}))
         Do While TurnNumber < Planet(target).BioRocketETA

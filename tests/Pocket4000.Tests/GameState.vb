@@ -42,6 +42,23 @@ Module GameState
     End Function
 
     ''' <summary>
+    ''' The open form of type T that is on screen, or Nothing.
+    ''' </summary>
+    Function Shown(Of T As Form)() As T
+        For Each f As Form In Application.OpenForms
+            If TypeOf f Is T AndAlso f.Visible Then Return CType(f, T)
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' The battle screen's picture of planet index (its Friend field P0 to P58).
+    ''' </summary>
+    Function PlanetPicture(ByVal battle As frmBattle1, ByVal index As Integer) As Control
+        Return CType(GetType(frmBattle1).GetProperty("P" & index, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(battle), Control)
+    End Function
+
+    ''' <summary>
     ''' Closes every form the test opened.
     ''' </summary>
     Sub CloseAll()

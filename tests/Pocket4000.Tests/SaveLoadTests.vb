@@ -51,15 +51,10 @@ Public Class SaveLoadTests
     Public Sub SavedGameLoadsBackOnTheNextStart()
         TurnNumber = 3
         ClickOn(battle.pbLaunch)
-        For Each f As Form In Application.OpenForms
-            If TypeOf f Is frmBattle2 AndAlso f.Visible Then
-                Dim launch As frmBattle2 = CType(f, frmBattle2)
-                launch.cmdShips1.PerformClick()
-                launch.hsbTroops.Value = 4
-                launch.cmdLaunch.PerformClick()
-                Exit For
-            End If
-        Next
+        Dim launch As frmBattle2 = Shown(Of frmBattle2)()
+        launch.cmdShips1.PerformClick()
+        launch.hsbTroops.Value = 4
+        launch.cmdLaunch.PerformClick()
         Player(0).Missile1ResearchDone = 5
         strPlayers(0) = "Ann"
         ExitWith(DialogResult.Yes)
@@ -73,11 +68,7 @@ Public Class SaveLoadTests
         menu(2).PerformClick()
         Assert.That(New Object() {TurnNumber, strPlayers(0), Ships(0).Launched, Ships(0).Troops, Player(0).Missile1ResearchDone, Planet(0).Owner},
                     [Is].EqualTo(New Object() {3, "Ann", True, 4, 5, 0}))
-        Dim loaded As frmBattle1 = Nothing
-        For Each f As Form In Application.OpenForms
-            If TypeOf f Is frmBattle1 AndAlso f.Visible Then loaded = CType(f, frmBattle1)
-        Next
-        Assert.That(loaded, [Is].Not.Null, "the battle screen opens on the saved game")
+        Assert.That(Shown(Of frmBattle1)(), [Is].Not.Null, "the battle screen opens on the saved game")
         Assert.That(start.Visible, [Is].False)
     End Sub
 
@@ -120,13 +111,10 @@ Public Class SaveLoadTests
         PlayerArray(2) = Klang
         Others(0) = 1
         PlayerCtr = 2
-        ClickOn(CType(GetType(frmBattle1).GetProperty("P0", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(battle), Control))
+        ClickOn(PlanetPicture(battle, 0))
         Assert.That(battle.cmdPlanetName.Enabled, [Is].True)
         battle.cmdPlanetName.PerformClick()
-        Dim post As frmMessage = Nothing
-        For Each f As Form In Application.OpenForms
-            If TypeOf f Is frmMessage Then post = CType(f, frmMessage)
-        Next
+        Dim post As frmMessage = Shown(Of frmMessage)()
         Focus(post)
         post.txtMessage.Text = "Attack at dawn"
         Assert.That(MessagesDuring(Sub() post.btnMessage.PerformClick()), [Is].EqualTo(New String() {"Message sent succesfully to Ben"}))
