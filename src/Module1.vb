@@ -646,8 +646,8 @@ Module Module1
         Dim x As Integer
         NumPlanets = Player(Current).NumPlanets
         ' With no planets left, a player whose ship is still in flight gets a one-time warning and
-        ' keeps playing. Otherwise the loss form replaces frmCurrent. In both cases PlanetIndex
-        ' keeps its previous contents.
+        ' keeps playing. Otherwise the loss form replaces frmCurrent, once: after its OK the player
+        ' plays on without planets. In both cases PlanetIndex keeps its previous contents.
         If NumPlanets < 1 Then
             If Ships(Player(Current).Ship1).Launched = True Or Ships(Player(Current).Ship2).Launched = True Then
                 ' This flag is a single global shared by all players, and only InitVariables
@@ -656,12 +656,12 @@ Module Module1
                     MessageBox.Show("Your Empire is on the verge of collapse!" & Chr(13) & "The forces already in flight are your final hope for survival...", "Warning!")
                     NoPlanetsLeftWarning = True
                 End If
-            Else
+            ElseIf LoseFormLoaded = False Then
                 Announce = "Loss"
                 frmCurrent.Hide()
                 frmLater.Show()
                 ' WriteFile saves this flag, so a loaded game remembers that the loss form was
-                ' reached.
+                ' reached and does not show it again.
                 LoseFormLoaded = True
             End If
             Exit Sub

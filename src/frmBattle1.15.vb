@@ -413,8 +413,9 @@ Partial Public Class frmBattle1
         End If
 
         ' Runs whether or not the turn was ended. Answering No still reselects the current
-        ' player's home planet.
-        picPlanet_Click(Player(Current).HomePlanet)
+        ' player's home planet. When the turn setup has handed the screen to the loss or demo-end
+        ' form, a lost home planet's "Not your planet" box would hold that form disabled.
+        If Me.Visible Then picPlanet_Click(Player(Current).HomePlanet)
 
         ' If the new current player has waiting messages, the message form is shown instead of
         ' this one.

@@ -73,15 +73,19 @@ Public Class SaveLoadTests
     End Sub
 
     <Test>
-    Public Sub LossPanelReturnsToTheBattleScreen()
+    Public Sub LossPanelOpensUsableAndReturnsToTheBattleScreenOnce()
         Dim board As frmAnnounce = battle.getAnnounce()
-        Planet(0).Owner = Neutral
+        Planet(0).Owner = Klang
         Player(0).NumPlanets = 0
-        CreatePlanetIndex(battle, board)
+        ' No modal box may open over the panel: Mono holds every other window disabled under one.
+        Assert.That(MessagesDuring(Sub() battle.cmdSaveTurn.PerformClick(), DialogResult.Yes), [Is].EqualTo(New String() {"Shift to Next Player?", "Klangs are making their move"}))
         Focus(board)
-        Assert.That(New Object() {battle.Visible, board.Visible, board.Controls.GetChildIndex(board.pLossGame), LoseFormLoaded}, [Is].EqualTo(New Object() {False, True, 0, True}))
+        Assert.That(New Object() {battle.Visible, board.Visible, board.Enabled, board.Controls.GetChildIndex(board.pLossGame), LoseFormLoaded}, [Is].EqualTo(New Object() {False, True, True, 0, True}))
         board.cmdLossOK.PerformClick()
+        MessagesDuring(Sub() Focus(battle))
         Assert.That(New Object() {battle.Visible, board.Visible, board.IsDisposed}, [Is].EqualTo(New Object() {True, False, False}))
+        MessagesDuring(Sub() battle.cmdSaveTurn.PerformClick(), DialogResult.Yes)
+        Assert.That(New Object() {TurnNumber, battle.Visible, board.Visible}, [Is].EqualTo(New Object() {3, True, False}), "the game goes on without planets")
         TechLevel = 11
         Assert.That(MessagesDuring(Sub() board.ShowTechDone()), [Has].Count.EqualTo(1), "later announcements still show")
     End Sub
