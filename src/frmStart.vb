@@ -32,8 +32,10 @@ Public Class frmStart
 
     Shared Sub Main()
         ' The loop runs without a main form, since this form is also the intel report shown with
-        ' ShowDialog. The game ends through its own Application.Exit calls.
+        ' ShowDialog. The game ends through its own Application.Exit calls, and closing the start
+        ' screen itself, not the report, ends it as its Exit does.
         Dim start As New frmStart
+        AddHandler start.FormClosed, Sub() If Not start.Modal Then Application.Exit()
         start.Show()
         Application.Run()
     End Sub
