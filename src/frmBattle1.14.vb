@@ -434,8 +434,9 @@ Partial Public Class frmBattle1
     End Sub
 
     Private Sub PBScanDraw_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
-        ' The bounding box is offset by half its size so it is centred on the active planet.
-        e.Graphics.DrawEllipse(New Pen(Color.Red), CInt(PBScanx1 - PBScanRadius / 2), CInt(PBScany1 - PBScanRadius / 2), PBScanRadius, PBScanRadius)
+        ' PBScanRadius is the range in pixels, so the bounding box reaches that far on each side of
+        ' the active planet.
+        e.Graphics.DrawEllipse(New Pen(Color.Red), PBScanx1 - PBScanRadius, PBScany1 - PBScanRadius, 2 * PBScanRadius, 2 * PBScanRadius)
     End Sub
 
     Private Sub pbShieldUpgrade_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _

@@ -89,6 +89,11 @@ Public Class BattleTests
         ClickOn(PlanetPicture(battle, 0))
         ClickOn(battle.pbScan)
         Assert.That(New Object() {ScannerOn, Planet(1).InScannerRange}, [Is].EqualTo(New Object() {True, True}))
+        ' The red circle's radius is the scanner's 1200-unit range, 80 pixels.
+        Dim home As Control = PlanetPicture(battle, 0)
+        Dim shot As New Bitmap(battle.PB1.Width, battle.PB1.Height)
+        battle.PB1.DrawToBitmap(shot, New Rectangle(0, 0, shot.Width, shot.Height))
+        Assert.That(shot.GetPixel(CInt(home.Left + home.Width / 2) + 80, CInt(home.Top + home.Height / 2)).ToArgb(), [Is].EqualTo(Color.Red.ToArgb()))
         ClickOn(battle.pbScan)
         Assert.That(ScannerOn, [Is].False)
     End Sub
