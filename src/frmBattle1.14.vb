@@ -118,9 +118,10 @@ Partial Public Class frmBattle1
                     "cost 30 resource units each", "Firing Cancelled", MessageBoxButtons.OK, _
                     MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
                 ' If the beam cannot be afforded, beam mode and the launch-site flag are switched
-                ' off again.
+                ' off again, and Launch, which the aiming disabled, works again.
                 BeamOn = False
                 Planet(ActivePlanet).BeamLaunchSite = False
+                pbLaunch.Enabled = True
             End If
         End If
     End Sub

@@ -99,10 +99,13 @@ Public Class BattleTests
     End Sub
 
     <Test>
-    Public Sub OneClickAimsTheIonBeam()
+    Public Sub IonBeamIsRefusedThenAimedWithOneClick()
         Player(0).BeamResearched = True
-        Player(0).NumResources = 30
+        Player(0).NumResources = 29
         ClickOn(PlanetPicture(battle, 0))
+        Assert.That(MessagesDuring(Sub() ClickOn(battle.pbLaunchIon)), [Has].Count.EqualTo(1))
+        Assert.That(New Object() {BeamOn, battle.pbLaunch.Enabled}, [Is].EqualTo(New Object() {False, True}), "Launch works again after Firing Cancelled")
+        Player(0).NumResources = 30
         Dim said As List(Of String) = MessagesDuring(Sub() ClickOn(battle.pbLaunchIon))
         Assert.That(BeamOn, [Is].True, String.Join(" | ", said))
     End Sub
