@@ -253,6 +253,7 @@ Partial Public Class options
         Me.cbNH.Enabled = False
         Me.cbNH.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold)
         Me.cbNH.Location = New System.Drawing.Point(8, 203)
+        Me.cbNH.Size = New System.Drawing.Size(100, 22)
         '
         'Label5
         '
@@ -265,6 +266,7 @@ Partial Public Class options
         Me.cbSW.Enabled = False
         Me.cbSW.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold)
         Me.cbSW.Location = New System.Drawing.Point(8, 164)
+        Me.cbSW.Size = New System.Drawing.Size(100, 22)
         '
         'Label4
         '
@@ -277,6 +279,7 @@ Partial Public Class options
         Me.cbSE.Enabled = False
         Me.cbSE.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold)
         Me.cbSE.Location = New System.Drawing.Point(8, 124)
+        Me.cbSE.Size = New System.Drawing.Size(100, 22)
         '
         'Label3
         '
@@ -289,6 +292,7 @@ Partial Public Class options
         Me.cbNE.DisplayMember = "2"
         Me.cbNE.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold)
         Me.cbNE.Location = New System.Drawing.Point(8, 84)
+        Me.cbNE.Size = New System.Drawing.Size(100, 22)
         Me.cbNE.ValueMember = "2"
         '
         'Label2
@@ -301,6 +305,7 @@ Partial Public Class options
         '
         Me.cbNW.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold)
         Me.cbNW.Location = New System.Drawing.Point(8, 44)
+        Me.cbNW.Size = New System.Drawing.Size(100, 22)
         '
         'Label1
         '
