@@ -1379,6 +1379,8 @@ Module Module1
 
         Private m_soundBytes As Byte()
         Private m_fileName As String
+        ' Holds m_soundBytes in place while asynchronous playback still reads it.
+        Private m_pinned As System.Runtime.InteropServices.GCHandle
 
         Public Sub New(ByVal fileName As String)
             'Initialize for wav file
@@ -1400,7 +1402,7 @@ Module Module1
         ''' <summary>
         ''' A file name, when set, takes priority over byte data. File playback blocks the caller
         ''' until the sound ends. Byte playback uses SND_ASYNC Or SND_MEMORY (1 Or 4 = 5) and
-        ''' returns at once.
+        ''' returns at once, so the bytes stay pinned until this object is finalized.
         ''' </summary>
         Public Sub Play()
             If m_fileName IsNot Nothing Then
@@ -1409,9 +1411,15 @@ Module Module1
                   IntPtr.Zero, CInt(Flags.SND_SYNC))
             Else
                 'Play byte data
+                If Not m_pinned.IsAllocated Then m_pinned = System.Runtime.InteropServices.GCHandle.Alloc(m_soundBytes, System.Runtime.InteropServices.GCHandleType.Pinned)
                 WCE_PlaySoundBytes(m_soundBytes, _
                    IntPtr.Zero, Fix(Flags.SND_ASYNC Or Flags.SND_MEMORY))
             End If
+        End Sub
+
+        Protected Overrides Sub Finalize()
+            If m_pinned.IsAllocated Then m_pinned.Free()
+            MyBase.Finalize()
         End Sub
     End Class
 

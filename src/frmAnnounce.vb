@@ -118,19 +118,19 @@ Public Class frmAnnounce
     Private Sub pWinGame_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pWinGame.Paint
         ' The outline runs from 5,5 to 233,288, leaving a margin of about 7 to 8 pixels inside the
         ' 240x296 panel.
-        e.Graphics.DrawRectangle(New Pen(Color.White), 5, 5, 228, 283)
+        e.Graphics.DrawRectangle(Pens.White, 5, 5, 228, 283)
     End Sub
 
     Private Sub pLossGame_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pLossGame.Paint
-        e.Graphics.DrawRectangle(New Pen(Color.White), 5, 5, 228, 283)
+        e.Graphics.DrawRectangle(Pens.White, 5, 5, 228, 283)
     End Sub
 
     Private Sub pTech_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pTech.Paint
-        e.Graphics.DrawRectangle(New Pen(Color.White), 5, 5, 228, 283)
+        e.Graphics.DrawRectangle(Pens.White, 5, 5, 228, 283)
     End Sub
 
     Private Sub pAnnounce_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pAnnounce.Paint
-        e.Graphics.DrawRectangle(New Pen(Color.White), 5, 5, 228, 283)
+        e.Graphics.DrawRectangle(Pens.White, 5, 5, 228, 283)
     End Sub
 
     Private Sub cmdContinue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdContinue.Click
@@ -410,11 +410,11 @@ Public Class frmAnnounce
     Private Sub pbTech_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pbTech.Paint
         ' Width - 1 and Height - 1 are used because the outline is drawn one pixel past the given
         ' size. For the 220x150 box, the corners land at 0,0 and 219,149.
-        e.Graphics.DrawRectangle(New Pen(Color.GreenYellow), 0, 0, pbTech.Width - 1, pbTech.Height - 1)
+        e.Graphics.DrawRectangle(Pens.GreenYellow, 0, 0, pbTech.Width - 1, pbTech.Height - 1)
     End Sub
 
     Private Sub pbAnnounce_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pbAnnounce.Paint
-        e.Graphics.DrawRectangle(New Pen(Color.GreenYellow), 0, 0, pbAnnounce.Width - 1, pbAnnounce.Height - 1)
+        e.Graphics.DrawRectangle(Pens.GreenYellow, 0, 0, pbAnnounce.Width - 1, pbAnnounce.Height - 1)
     End Sub
 
 End Class

@@ -49,7 +49,7 @@ Partial Public Class frmBattle1
             NumPlanets1 = 999
         End If
         If Ships(Player(Current).Ship2).Launched = True Then
-            activeship = Player(Current).Ship1
+            activeship = Player(Current).Ship2
             For x = 0 To 58
                 Planet(x).InRange = False
             Next
@@ -244,8 +244,8 @@ Partial Public Class frmBattle1
     End Sub
 
     Private Sub pics_Paint(ByVal sender As Object, ByVal e As PaintEventArgs)
-        e.Graphics.DrawRectangle(New Pen(Color.White), _
-        0, 0, pics.Width - 1, pics.Height - 1)
+        e.Graphics.DrawRectangle(Pens.White, _
+        0, 0, CType(sender, Control).Width - 1, CType(sender, Control).Height - 1)
     End Sub
 
     Public Sub fillPlanets()

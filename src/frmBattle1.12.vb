@@ -317,11 +317,13 @@ Partial Public Class frmBattle1
 		Dim aCircle As Integer
 		' A zero entry is skipped, as slots after the last in-range planet stay cleared. Each ring
 		' starts 3 pixels left of and above the planet picture.
-		For Each aCircle In EllipseCount
-			If aCircle <> 0 Then
-				e.Graphics.DrawEllipse(New Pen(EllipseColor), picPlanet(aCircle).Left - 3, picPlanet(aCircle).Top - 3, picPlanet(aCircle).Width + 5, picPlanet(aCircle).Height + 5)
-			End If
-		Next
+		Using ringPen As New Pen(EllipseColor)
+			For Each aCircle In EllipseCount
+				If aCircle <> 0 Then
+					e.Graphics.DrawEllipse(ringPen, picPlanet(aCircle).Left - 3, picPlanet(aCircle).Top - 3, picPlanet(aCircle).Width + 5, picPlanet(aCircle).Height + 5)
+				End If
+			Next
+		End Using
 
 
 	End Sub

@@ -298,7 +298,7 @@ Partial Public Class frmBattle1
         PBPlanet = PB1
 
         ' The mode is toggled before the research and resource check. The Else branch below
-        ' therefore has to undo the flags and the disabled launch button.
+        ' therefore has to undo the flags, the disabled launch button and the paint handler.
         If BioRocketOn = True Then
             BioRocketOn = False
             Planet(CInt(ActivePlanet)).LaunchSite = False
@@ -374,6 +374,7 @@ Partial Public Class frmBattle1
             BioRocketOn = False
             Planet(CInt(ActivePlanet)).LaunchSite = False
             pbLaunch.Enabled = True
+            RemoveHandler PBPlanet.Paint, AddressOf PBPlanet_Paint
         End If
 
     End Sub
@@ -476,6 +477,7 @@ Partial Public Class frmBattle1
             BioRocketOn = False
             Planet(CInt(ActivePlanet)).LaunchSite = False
             pbLaunch.Enabled = True
+            RemoveHandler PBPlanet.Paint, AddressOf PBPlanet_Paint
         End If
     End Sub
 
@@ -504,7 +506,7 @@ Partial Public Class frmBattle1
         IonCost = 30
 
         ' The mode is toggled before the research and resource check. The Else branch resets
-        ' BeamOn and the launch site flag.
+        ' BeamOn, the launch site flag, the launch button and the paint handler.
         If BeamOn Then
             BeamOn = False
             Planet(CInt(ActivePlanet)).BeamLaunchSite = False
@@ -575,6 +577,8 @@ Partial Public Class frmBattle1
             MessageBox.Show("Insufficient funds - Ion Beams" & ControlChars.CrLf & "cost 30 resource units each", "Firing Cancelled", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
             BeamOn = False
             Planet(CInt(ActivePlanet)).BeamLaunchSite = False
+            pbLaunch.Enabled = True
+            RemoveHandler IonPlanet.Paint, AddressOf IonPlanet_Paint
         End If
     End Sub
 

@@ -118,10 +118,12 @@ Partial Public Class frmBattle1
                     "cost 30 resource units each", "Firing Cancelled", MessageBoxButtons.OK, _
                     MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
                 ' If the beam cannot be afforded, beam mode and the launch-site flag are switched
-                ' off again, and Launch, which the aiming disabled, works again.
+                ' off again, its drawing is detached, and Launch, which the aiming disabled, works
+                ' again.
                 BeamOn = False
                 Planet(ActivePlanet).BeamLaunchSite = False
                 pbLaunch.Enabled = True
+                RemoveHandler IonPlanet.Paint, AddressOf IonPlanet_Paint
             End If
         End If
     End Sub
@@ -195,6 +197,7 @@ Partial Public Class frmBattle1
                             ' 0 becomes 1 or 2, and 1 becomes 2 or 3.
                             tmp = RanNum.Next(1, 3)
                             Planet(ActivePlanet).Resources = Planet(ActivePlanet).Resources + tmp
+                            Settled = True
                         End If
                         'End New Feature - minimum resources for detoxification
                         msg = "Detoxification complete: planetary environment now suitable for Troops"
@@ -203,7 +206,7 @@ Partial Public Class frmBattle1
                             Settled = False
                         End If
                         PlaySound(GetPath() & "\Quiet.wav")
-                        MessageBox.Show(msg, "Detoxification complete", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+                        MessageBox.Show(msg, "Detoxification complete", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
                         ' Background values 1 to 5 select the clean images P0 to P4. Any other
                         ' value keeps the current image.
                         Select Case Planet(ActivePlanet).BackGround

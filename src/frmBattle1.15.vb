@@ -452,7 +452,7 @@ Partial Public Class frmBattle1
         ' The size comes from enemyPlanet, the last box assigned in the marking loop, not from
         ' sender. Every marked box gets that box's outline size. Width - 1 and Height - 1 keep the
         ' right and bottom edges inside the box.
-        e.Graphics.DrawRectangle(New Pen(Color.Red), 0, 0, enemyPlanet.Width - 1, enemyPlanet.Height - 1)
+        e.Graphics.DrawRectangle(Pens.Red, 0, 0, enemyPlanet.Width - 1, enemyPlanet.Height - 1)
 
     End Sub
 

@@ -123,11 +123,10 @@ Partial Public Class frmBattle1
             C = StatArray(0)
         Loop Until C = Alien
 
-        For T1 = 1 To 58
+        For T1 = 0 To 58
             ' Flags planets held by the alien race or by the three entries that follow it in the
             ' rotated order; StatArray(4) is left out. The planet must also have fewer than 4
-            ' troops and fewer than 2 assault mechs. The loop starts at 1, so planet 0 is never
-            ' flagged here.
+            ' troops and fewer than 2 assault mechs.
             If (Planet(T1).Owner = StatArray(0) Or Planet(T1).Owner = StatArray(1) Or Planet(T1).Owner = StatArray(2) Or Planet(T1).Owner = StatArray(3)) And (Planet(T1).Troops < 4 And Planet(T1).AssaultTroops < 2) Then    'Alien held planet - (Not heavy Troops Present)
                 Select Case AILevel
                     Case 0
@@ -384,16 +383,16 @@ Partial Public Class frmBattle1
 
     Private Sub pGeneralInfo_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pGeneralInfo.Paint
         ' Fixed 228 by 283 outline at 5,5, independent of the panel size.
-        e.Graphics.DrawRectangle(New Pen(Color.White), 5, 5, 228, 283)
+        e.Graphics.DrawRectangle(Pens.White, 5, 5, 228, 283)
     End Sub
     Private Sub pPlayerStat_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pPlayerStat.Paint
-        e.Graphics.DrawRectangle(New Pen(Color.White), 5, 5, 228, 283)
+        e.Graphics.DrawRectangle(Pens.White, 5, 5, 228, 283)
     End Sub
 
     Private Sub pbPlayerStat_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pbPlayerStat.Paint
         ' Width - 1 and Height - 1 are used because DrawRectangle covers width + 1 pixels, so the
         ' outline stays inside the control.
-        e.Graphics.DrawRectangle(New Pen(Color.Yellow), 0, 0, pbPlayerStat.Width - 1, pbPlayerStat.Height - 1)
+        e.Graphics.DrawRectangle(Pens.Yellow, 0, 0, pbPlayerStat.Width - 1, pbPlayerStat.Height - 1)
     End Sub
 
     ''' <summary>
@@ -564,12 +563,12 @@ Partial Public Class frmBattle1
         TheX = 38
         Xmax = gridpic.Width - 5
         For X = TheX To Xmax Step 41
-            e.Graphics.DrawLine(New Pen(Color.Yellow), X, 7, X, gridpic.Height - 6)
+            e.Graphics.DrawLine(Pens.Yellow, X, 7, X, gridpic.Height - 6)
         Next
         TheY = 30
         Ymax = gridpic.Height - 5
         For Y = TheY To Ymax Step 28
-            e.Graphics.DrawLine(New Pen(Color.Yellow), 7, Y, gridpic.Width - 6, Y)
+            e.Graphics.DrawLine(Pens.Yellow, 7, Y, gridpic.Width - 6, Y)
         Next
     End Sub
 

@@ -287,17 +287,21 @@ Partial Public Class frmBattle1
     Private Sub pbShip1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pbShip1.Paint
         ' The fill, the border and its Width - 1 and Height - 1 bounds keep the outline inside the
         ' control's right and bottom edges.
-        e.Graphics.FillRectangle(New SolidBrush(SystemColors.Control), 0, 0, pbShip1.Width - 1, pbShip1.Height - 1)
-        e.Graphics.DrawString("S1", New Font("Tahoma", 8.25F, FontStyle.Bold), New SolidBrush(Color.Black), 8.0F, 3.0F)
-        e.Graphics.DrawRectangle(New Pen(Color.Black), 0, 0, pbShip1.Width - 1, pbShip1.Height - 1)
+        e.Graphics.FillRectangle(SystemBrushes.Control, 0, 0, pbShip1.Width - 1, pbShip1.Height - 1)
+        Using shipFont As New Font("Tahoma", 8.25F, FontStyle.Bold)
+            e.Graphics.DrawString("S1", shipFont, Brushes.Black, 8.0F, 3.0F)
+        End Using
+        e.Graphics.DrawRectangle(Pens.Black, 0, 0, pbShip1.Width - 1, pbShip1.Height - 1)
     End Sub
     ''' <summary>
     ''' This mirrors pbShip1_Paint with the S2 label. Layout changes belong in both.
     ''' </summary>
     Private Sub pbShip2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pbShip2.Paint
-        e.Graphics.FillRectangle(New SolidBrush(SystemColors.Control), 0, 0, pbShip2.Width - 1, pbShip2.Height - 1)
-        e.Graphics.DrawString("S2", New Font("Tahoma", 8.25F, FontStyle.Bold), New SolidBrush(Color.Black), 8.0F, 3.0F)
-        e.Graphics.DrawRectangle(New Pen(Color.Black), 0, 0, pbShip2.Width - 1, pbShip2.Height - 1)
+        e.Graphics.FillRectangle(SystemBrushes.Control, 0, 0, pbShip2.Width - 1, pbShip2.Height - 1)
+        Using shipFont As New Font("Tahoma", 8.25F, FontStyle.Bold)
+            e.Graphics.DrawString("S2", shipFont, Brushes.Black, 8.0F, 3.0F)
+        End Using
+        e.Graphics.DrawRectangle(Pens.Black, 0, 0, pbShip2.Width - 1, pbShip2.Height - 1)
     End Sub
     Private Sub pbShip1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pbShip1.MouseDown
         ' Assigning Nothing to an Integer sets it to 0.

@@ -698,7 +698,9 @@ Partial Public Class frmBattle1
     ''' top-left corner.
     ''' </summary>
     Private Sub pbMainDraw_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs)
-        e.Graphics.DrawString(Planet(PBMainIndex).Name, New System.Drawing.Font("Arial", 8, FontStyle.Regular), New SolidBrush(System.Drawing.Color.White), 0, 0)
+        Using nameFont As New System.Drawing.Font("Arial", 8, FontStyle.Regular)
+            e.Graphics.DrawString(Planet(PBMainIndex).Name, nameFont, Brushes.White, 0, 0)
+        End Using
     End Sub
 
 End Class

@@ -161,13 +161,12 @@ Partial Class frmBattle2
                         IonBeamETATest = Planet(Counter).BeamETA - TurnNumber
                         If IonBeamETATest <= 3 Then
                             If IonBeamETATest > 0 Then
-                                IonBeamIndex(IndexCounter) = Counter
+                                ' Only the three slots that the Show routines read are filled.
+                                If IndexCounter <= 3 Then IonBeamIndex(IndexCounter) = Counter
                                 IndexCounter = IndexCounter + 1
+                                IonBeamCounter = IonBeamCounter + 1
                             End If
                         End If
-                        ' This counts every beam still in flight, including those more than 3
-                        ' turns away. Only beams due in 1 to 3 turns get an IonBeamIndex slot.
-                        IonBeamCounter = IonBeamCounter + 1
                     End If
                 End If
 
@@ -328,13 +327,12 @@ Partial Class frmBattle2
                         RocketETATest = Planet(Counter).BioRocketETA - TurnNumber
                         If RocketETATest <= 3 Then
                             If RocketETATest > 0 Then
-                                RocketIndex(IndexCounter) = Counter
+                                ' Only the three slots that the Show routines read are filled.
+                                If IndexCounter <= 3 Then RocketIndex(IndexCounter) = Counter
                                 IndexCounter = IndexCounter + 1
+                                RocketCounter = RocketCounter + 1
                             End If
                         End If
-                        ' This counts every rocket still in flight, including those more than 3
-                        ' turns away. Only rockets due in 1 to 3 turns get a RocketIndex slot.
-                        RocketCounter = RocketCounter + 1
                     End If
                 End If
 
@@ -572,14 +570,16 @@ Partial Class frmBattle2
 
     End Sub
     Private Sub pbPlanetView_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
-        Dim myBrush As SolidBrush = New SolidBrush(Color.White)
+        Dim myBrush As Brush = Brushes.White
         ' Width - 1 and Height - 1 keep the right and bottom edges of the border inside the
         ' picture.
-        e.Graphics.DrawRectangle(New Pen(Color.White), 0, 0, pbPlanetView.Width - 1, pbPlanetView.Height - 1)
-        e.Graphics.DrawString(Planet(PlanetView_Index).Name, New Font("Arial", 10, System.Drawing.FontStyle.Regular), myBrush, 5, 5)
-        ' On the 218x136 picture these lines start at x 87, y 96 and y 116.
-        e.Graphics.DrawString("Resources           " & Planet(PlanetView_Index).Resources, New Font("Arial", 10, System.Drawing.FontStyle.Regular), myBrush, pbPlanetView.Width - 131, pbPlanetView.Height - 40)
-        e.Graphics.DrawString("Combat Strength " & Planet(PlanetView_Index).CombatStrength, New Font("Arial", 10, System.Drawing.FontStyle.Regular), myBrush, pbPlanetView.Width - 131, pbPlanetView.Height - 20)
+        e.Graphics.DrawRectangle(Pens.White, 0, 0, pbPlanetView.Width - 1, pbPlanetView.Height - 1)
+        Using myFont As New Font("Arial", 10, System.Drawing.FontStyle.Regular)
+            e.Graphics.DrawString(Planet(PlanetView_Index).Name, myFont, myBrush, 5, 5)
+            ' On the 218x136 picture these lines start at x 87, y 96 and y 116.
+            e.Graphics.DrawString("Resources           " & Planet(PlanetView_Index).Resources, myFont, myBrush, pbPlanetView.Width - 131, pbPlanetView.Height - 40)
+            e.Graphics.DrawString("Combat Strength " & Planet(PlanetView_Index).CombatStrength, myFont, myBrush, pbPlanetView.Width - 131, pbPlanetView.Height - 20)
+        End Using
     End Sub
 
     Private Sub Load_LaunchPanel()        'Graphical cues to player on ship launch status
@@ -656,7 +656,7 @@ Partial Class frmBattle2
 
     End Sub
     Private Sub pbCombat_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
-        e.Graphics.DrawString(CombatTally, New Font("Arial", 10, System.Drawing.FontStyle.Regular), New SolidBrush(Color.Yellow), pbCombat.Width / 2 - 4, pbCombat.Height - 16)
+        e.Graphics.DrawString(CombatTally, New Font("Arial", 10, System.Drawing.FontStyle.Regular), Brushes.Yellow, pbCombat.Width / 2 - 4, pbCombat.Height - 16)
     End Sub
 
 
@@ -763,10 +763,10 @@ Partial Class frmBattle2
         Me.Hide()
     End Sub
     Private Sub pLaunch_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pLaunch.Paint
-        e.Graphics.DrawRectangle(New Pen(Color.White), 5, 5, 228, 283)
+        e.Graphics.DrawRectangle(Pens.White, 5, 5, 228, 283)
     End Sub
     Private Sub pPlanetView_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pPlanetView.Paint
-        e.Graphics.DrawRectangle(New Pen(Color.White), 5, 5, 228, 283)
+        e.Graphics.DrawRectangle(Pens.White, 5, 5, 228, 283)
     End Sub
 
     Private Sub cbSabotage_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbSabotage.Click
@@ -777,17 +777,18 @@ Partial Class frmBattle2
             Else
                 hsbTroops.Value = 0
                 lTroopsNum.Text = CStr(0)
-
+                hsbTroops.Enabled = True
             End If
             If Planet(ActivePlanet).AssaultTroops = 0 Then
                 hsbMechs.Enabled = False
             Else
                 hsbMechs.Value = 0
                 lMechsNum.Text = CStr(0)
+                hsbMechs.Enabled = True
             End If
             cbSabotage.Checked = False
-            ' Unticking sabotage also clears the cloak. The troop and mech counts go back to 0, or
-            ' the sliders are disabled when the planet has none.
+            ' Unticking sabotage also clears the cloak. The troop and mech counts go back to 0 on
+            ' sliders that work again, or the sliders are disabled when the planet has none.
             cbCloak.Checked = False
         End If
         If cbSabotage.Checked = True Then                           'No one on board a sabotage ship
@@ -809,10 +810,11 @@ Partial Class frmBattle2
     End Sub
 
     Private Sub cbUltraWarp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbUltraWarp.Click
-        ' The cost is set on every click, so UltraWarpCost is 7 from the first click onward.
+        ' The cost is set on every click, so UltraWarpCost is 7 from the first click onward. The
+        ' options already ticked are paid for at launch too, so their costs count here.
         UltraWarpCost = 7
         If cbUltraWarp.Checked = True Then
-            If Player(Current).NumResources < UltraWarpCost Then
+            If Player(Current).NumResources < UltraWarpCost + IIf(cbCloak.Checked, CloakingCost, 0) + IIf(cbWormHole.Checked, WormholeCost, 0) Then
                 PlaySound(GetPath() & "\Quiet.wav")
                 MessageBox.Show("The UltraWarp engine requires" & vbCrLf & " 7 resources to activate", "UltraWarp Not Enabled", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
                 cbUltraWarp.Checked = False
@@ -824,7 +826,7 @@ Partial Class frmBattle2
         ' The cost is set on every click, so CloakingCost is 3 from the first click onward.
         CloakingCost = 3
         If cbCloak.Checked = True Then
-            If Player(Current).NumResources < CloakingCost Then
+            If Player(Current).NumResources < CloakingCost + IIf(cbUltraWarp.Checked, UltraWarpCost, 0) + IIf(cbWormHole.Checked, WormholeCost, 0) Then
                 PlaySound(GetPath() & "\Quiet.wav")
                 MessageBox.Show("The Cloaking Device costs 3 resources to power up", "Device Not Installed", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
                 cbCloak.Checked = False
@@ -836,7 +838,7 @@ Partial Class frmBattle2
         ' The cost is set on every click, so WormholeCost is 50 from the first click onward.
         WormholeCost = 50
         If cbWormHole.Checked = True Then
-            If Player(Current).NumResources < WormholeCost Then
+            If Player(Current).NumResources < WormholeCost + IIf(cbUltraWarp.Checked, UltraWarpCost, 0) + IIf(cbCloak.Checked, CloakingCost, 0) Then
                 PlaySound(GetPath() & "\Quiet.wav")
                 MessageBox.Show("The Wormhole Generator requires" & vbCrLf & "50 resources to operate", "Information", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
                 cbWormHole.Checked = False
@@ -907,7 +909,7 @@ Partial Class frmBattle2
         End If
 
 
-        If Planet(ActivePlanet).AssaultTroops > 0 Then
+        If Player(Current).MechResearched = True And Planet(ActivePlanet).AssaultTroops > 0 Then
             hsbMechs.Enabled = True
             ' Same +1 offset as the troop slider, so the top value equals the planet's mechs. The
             ' cap of 6 limits a small ship to 5 mechs.
@@ -967,24 +969,24 @@ Partial Class frmBattle2
         ' A new Random on each paint moves the stars every time the panel repaints.
         Dim Star_Random As Random = New Random
 
-        e.Graphics.DrawEllipse(New Pen(Color.Yellow), 130, -50, pRocketETA.Height * 2, pRocketETA.Height * 2)
-        e.Graphics.DrawEllipse(New Pen(Color.Yellow), 100, -50, pRocketETA.Height * 2, pRocketETA.Height * 2)
-        e.Graphics.DrawEllipse(New Pen(Color.Yellow), 70, -50, pRocketETA.Height * 2, pRocketETA.Height * 2)
+        e.Graphics.DrawEllipse(Pens.Yellow, 130, -50, pRocketETA.Height * 2, pRocketETA.Height * 2)
+        e.Graphics.DrawEllipse(Pens.Yellow, 100, -50, pRocketETA.Height * 2, pRocketETA.Height * 2)
+        e.Graphics.DrawEllipse(Pens.Yellow, 70, -50, pRocketETA.Height * 2, pRocketETA.Height * 2)
 
         Dim Counter As Integer
 
         For Counter = 1 To 95
             Dim tmpX As Integer = Star_Random.Next(pRocketETA.Width)
             Dim tmpY As Integer = Star_Random.Next(pRocketETA.Height)
-            e.Graphics.DrawRectangle(New Pen(Color.Gray), tmpX, tmpY, 1, 1)
+            e.Graphics.DrawRectangle(Pens.Gray, tmpX, tmpY, 1, 1)
         Next
 
-        e.Graphics.DrawRectangle(New Pen(Color.White), 5, 5, 228, 92)
+        e.Graphics.DrawRectangle(Pens.White, 5, 5, 228, 92)
 
         ' The black strips cover the ellipses and stars above and below the white frame, 5 pixels
         ' at the top and 7 at the bottom.
-        e.Graphics.FillRectangle(New SolidBrush(Color.Black), 0, 0, pRocketETA.Width, 5)
-        e.Graphics.FillRectangle(New SolidBrush(Color.Black), 0, pRocketETA.Height - 6, pRocketETA.Width, 7)
+        e.Graphics.FillRectangle(Brushes.Black, 0, 0, pRocketETA.Width, 5)
+        e.Graphics.FillRectangle(Brushes.Black, 0, pRocketETA.Height - 6, pRocketETA.Width, 7)
 
 
     End Sub
@@ -992,24 +994,24 @@ Partial Class frmBattle2
         ' A new Random on each paint moves the stars every time the panel repaints.
         Dim Star_Random As Random = New Random
 
-        e.Graphics.DrawEllipse(New Pen(Color.Yellow), 130, -50, pIonETA.Height * 2, pIonETA.Height * 2)
-        e.Graphics.DrawEllipse(New Pen(Color.Yellow), 100, -50, pIonETA.Height * 2, pIonETA.Height * 2)
-        e.Graphics.DrawEllipse(New Pen(Color.Yellow), 70, -50, pIonETA.Height * 2, pIonETA.Height * 2)
+        e.Graphics.DrawEllipse(Pens.Yellow, 130, -50, pIonETA.Height * 2, pIonETA.Height * 2)
+        e.Graphics.DrawEllipse(Pens.Yellow, 100, -50, pIonETA.Height * 2, pIonETA.Height * 2)
+        e.Graphics.DrawEllipse(Pens.Yellow, 70, -50, pIonETA.Height * 2, pIonETA.Height * 2)
 
         Dim Counter As Integer
 
         For Counter = 1 To 95
             Dim tmpX As Integer = Star_Random.Next(pIonETA.Width)
             Dim tmpY As Integer = Star_Random.Next(pIonETA.Height)
-            e.Graphics.DrawRectangle(New Pen(Color.Gray), tmpX, tmpY, 1, 1)
+            e.Graphics.DrawRectangle(Pens.Gray, tmpX, tmpY, 1, 1)
         Next
 
-        e.Graphics.DrawRectangle(New Pen(Color.White), 5, 5, 228, 92)
+        e.Graphics.DrawRectangle(Pens.White, 5, 5, 228, 92)
 
         ' The black strips cover the ellipses and stars above and below the white frame, 5 pixels
         ' at the top and 7 at the bottom.
-        e.Graphics.FillRectangle(New SolidBrush(Color.Black), 0, 0, pIonETA.Width, 5)
-        e.Graphics.FillRectangle(New SolidBrush(Color.Black), 0, pIonETA.Height - 6, pIonETA.Width, 7)
+        e.Graphics.FillRectangle(Brushes.Black, 0, 0, pIonETA.Width, 5)
+        e.Graphics.FillRectangle(Brushes.Black, 0, pIonETA.Height - 6, pIonETA.Width, 7)
 
 
     End Sub

@@ -18,7 +18,7 @@ Partial Public Class frmHelp
     Private Sub frmHelp_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         ' The yellow frame is inset 5 pixels. With a width of 228 its right edge falls at x=233 on
         ' the 240-wide client.
-        e.Graphics.DrawRectangle(New Pen(Color.Yellow), 5, 5, 228, 283)
+        e.Graphics.DrawRectangle(Pens.Yellow, 5, 5, 228, 283)
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
@@ -35,12 +35,12 @@ Partial Public Class frmHelp
         ' e.Graphics belongs to the box being painted, so the frame is drawn in that box's own
         ' coordinates. pbHelp1's size serves for all seven because every icon is 21x22. The minus
         ' one keeps the right and bottom edges inside, at x=20 and y=21.
-        e.Graphics.DrawRectangle(New Pen(Color.Red), 0, 0, pbHelp1.Width - 1, pbHelp1.Height - 1)
+        e.Graphics.DrawRectangle(Pens.Red, 0, 0, pbHelp1.Width - 1, pbHelp1.Height - 1)
     End Sub
     Private Sub pbHelpSecond_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pbHelp8.Paint, pbHelp9.Paint, pbHelp10.Paint, pbHelp11.Paint, pbHelp12.Paint, pbHelp13.Paint, pbHelp14.Paint
         ' The second row uses the same frame, sized from pbHelp1, which holds while all icons stay
         ' 21x22.
-        e.Graphics.DrawRectangle(New Pen(Color.Red), 0, 0, pbHelp1.Width - 1, pbHelp1.Height - 1)
+        e.Graphics.DrawRectangle(Pens.Red, 0, 0, pbHelp1.Width - 1, pbHelp1.Height - 1)
     End Sub
     ''' <summary>
     ''' The sender is compared by reference to pick the text. A box listed in Handles but missing

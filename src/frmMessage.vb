@@ -98,7 +98,7 @@ Partial Public Class frmMessage
     End Sub
 
     Private Sub pnlCompose_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pnlCompose.Paint
-        e.Graphics.DrawRectangle(New Pen(Color.Yellow), 5, 5, 228, 255)
+        e.Graphics.DrawRectangle(Pens.Yellow, 5, 5, 228, 255)
     End Sub
 
     Private Sub btnMessage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMessage.Click
@@ -141,7 +141,7 @@ Partial Public Class frmMessage
     End Function
 
     Private Sub pnlDisplay_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pnlDisplay.Paint
-        e.Graphics.DrawRectangle(New Pen(Color.Yellow), 5, 5, 228, 255)
+        e.Graphics.DrawRectangle(Pens.Yellow, 5, 5, 228, 255)
     End Sub
 
     Private Sub btnBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBack.Click

@@ -77,15 +77,15 @@ Partial Public Class frmResearch
     Private Sub Panel1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel1.Paint
         ' Draws a white frame from (5,5) to (233,288). The same box is drawn on all three panels
         ' so they look alike when swapped.
-        e.Graphics.DrawRectangle(New Pen(Color.White), 5, 5, 228, 283)
+        e.Graphics.DrawRectangle(Pens.White, 5, 5, 228, 283)
     End Sub
 
     Private Sub Panel3_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel3.Paint
-        e.Graphics.DrawRectangle(New Pen(Color.White), 5, 5, 228, 283)
+        e.Graphics.DrawRectangle(Pens.White, 5, 5, 228, 283)
     End Sub
 
     Private Sub pAmount_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pAmount.Paint
-        e.Graphics.DrawRectangle(New Pen(Color.White), 5, 5, 228, 283)
+        e.Graphics.DrawRectangle(Pens.White, 5, 5, 228, 283)
     End Sub
 
     ''' <summary>

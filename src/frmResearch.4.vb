@@ -153,7 +153,7 @@ Partial Public Class frmResearch
 
             If Player(Current).CloakingResearched = True Then e.Graphics.FillRectangle(New SolidBrush(Color.Red), 0, 0, PictureBox16.Width, PictureBox16.Height)
 
-            e.Graphics.DrawString(" Cloaking Device" & vbCrLf & "    BioRockets", New Font(FontFamily.GenericSansSerif, 8, FontStyle.Bold), New SolidBrush(Color.Black), 5, 2)
+            e.Graphics.DrawString(" Cloaking Device", New Font(FontFamily.GenericSansSerif, 8, FontStyle.Bold), New SolidBrush(Color.Black), 5, 2)
             e.Graphics.DrawRectangle(New Pen(Color.Black), 0, 0, PictureBox16.Width - 1, PictureBox16.Height - 1)
 
         ElseIf sender Is PictureBox17 Then
@@ -167,7 +167,7 @@ Partial Public Class frmResearch
 
             If Player(Current).ProbabilityResearched = True Then e.Graphics.FillRectangle(New SolidBrush(Color.Red), 0, 0, PictureBox18.Width, PictureBox18.Height)
 
-            e.Graphics.DrawString("Probability Drive" & vbCrLf & "    Ion Beam", New Font(FontFamily.GenericSansSerif, 8, FontStyle.Bold), New SolidBrush(Color.Black), 5, 2)
+            e.Graphics.DrawString("Probability Drive", New Font(FontFamily.GenericSansSerif, 8, FontStyle.Bold), New SolidBrush(Color.Black), 5, 2)
             e.Graphics.DrawRectangle(New Pen(Color.Black), 0, 0, PictureBox18.Width - 1, PictureBox18.Height - 1)
 
         End If
@@ -220,14 +220,14 @@ Partial Public Class frmResearch
 
             If Player(Current).ScannerResearched = True Then e.Graphics.FillRectangle(New SolidBrush(Color.Red), 0, 0, PictureBox23.Width, PictureBox23.Height)
 
-            e.Graphics.DrawString(" Short-Range Scanner" & vbCrLf & "   Production", New Font(FontFamily.GenericSansSerif, 8, FontStyle.Bold), New SolidBrush(Color.Black), 0, 2)
+            e.Graphics.DrawString(" Short-Range Scanner", New Font(FontFamily.GenericSansSerif, 8, FontStyle.Bold), New SolidBrush(Color.Black), 0, 2)
             e.Graphics.DrawRectangle(New Pen(Color.Black), 0, 0, PictureBox23.Width - 1, PictureBox23.Height - 1)
 
         ElseIf sender Is PictureBox24 Then
 
             If Player(Current).DeepScannerResearched = True Then e.Graphics.FillRectangle(New SolidBrush(Color.Red), 0, 0, PictureBox24.Width, PictureBox24.Height)
 
-            e.Graphics.DrawString(" Long-Range Scanner" & vbCrLf & " DeToxification", New Font(FontFamily.GenericSansSerif, 8, FontStyle.Bold), New SolidBrush(Color.Black), 0, 2)
+            e.Graphics.DrawString(" Long-Range Scanner", New Font(FontFamily.GenericSansSerif, 8, FontStyle.Bold), New SolidBrush(Color.Black), 0, 2)
             e.Graphics.DrawRectangle(New Pen(Color.Black), 0, 0, PictureBox24.Width - 1, PictureBox24.Height - 1)
 
         ElseIf sender Is PictureBox25 Then
@@ -241,7 +241,7 @@ Partial Public Class frmResearch
 
             If Player(Current).WarpScannerResearched = True Then e.Graphics.FillRectangle(New SolidBrush(Color.Red), 0, 0, PictureBox26.Width, PictureBox26.Height)
 
-            e.Graphics.DrawString("  Warp Scanner" & vbCrLf & "  Environments", New Font(FontFamily.GenericSansSerif, 8, FontStyle.Bold), New SolidBrush(Color.Black), 0, 2)
+            e.Graphics.DrawString("  Warp Scanner", New Font(FontFamily.GenericSansSerif, 8, FontStyle.Bold), New SolidBrush(Color.Black), 0, 2)
             e.Graphics.DrawRectangle(New Pen(Color.Black), 0, 0, PictureBox26.Width - 1, PictureBox26.Height - 1)
 
         End If
@@ -257,22 +257,22 @@ Partial Public Class frmResearch
 
         ' The background fill has to come first, because drawing it after the outlines would paint
         ' over them.
-        e.Graphics.FillRectangle(New SolidBrush(Color.LightSlateGray), 0, 0, TabPage1.Width, TabPage1.Height)
+        e.Graphics.FillRectangle(Brushes.LightSlateGray, 0, 0, TabPage1.Width, TabPage1.Height)
 
         ' Each outline starts one pixel up and left of its control and is one pixel larger, and
         ' DrawRectangle spans one pixel more than the size given, so the box lands just outside
         ' the control. For a control at Left 10 with Width 100, the box covers x 9 to 110, leaving
         ' pixels 10 to 109 to the control.
-        e.Graphics.DrawRectangle(New Pen(Color.Black), lPlanetResearch.Left - 1, lPlanetResearch.Top - 1, lPlanetResearch.Width + 1, lPlanetResearch.Height + 1)
+        e.Graphics.DrawRectangle(Pens.Black, lPlanetResearch.Left - 1, lPlanetResearch.Top - 1, lPlanetResearch.Width + 1, lPlanetResearch.Height + 1)
         ' The level-1 base button is always outlined, since nothing here gates it.
-        e.Graphics.DrawRectangle(New Pen(Color.Black), rbMissileBase1Research.Left - 1, rbMissileBase1Research.Top - 1, rbMissileBase1Research.Width + 1, rbMissileBase1Research.Height + 1)
+        e.Graphics.DrawRectangle(Pens.Black, rbMissileBase1Research.Left - 1, rbMissileBase1Research.Top - 1, rbMissileBase1Research.Width + 1, rbMissileBase1Research.Height + 1)
         ' An outline appears only once its prerequisite is researched: level-2 bases after level-1
         ' missiles, planetary shields after level-2 missiles, and plasma shields after planetary
         ' shields. This outline takes its width and height from the level-1 button, so the two
         ' buttons must stay the same size for it to line up.
-        If Player(Current).Missile1Researched = True Then e.Graphics.DrawRectangle(New Pen(Color.Black), rbMissileBase2Research.Left - 1, rbMissileBase2Research.Top - 1, rbMissileBase1Research.Width + 1, rbMissileBase1Research.Height + 1)
-        If Player(Current).Missile2Researched = True Then e.Graphics.DrawRectangle(New Pen(Color.Black), rbPlanetShieldResearch.Left - 1, rbPlanetShieldResearch.Top - 1, rbPlanetShieldResearch.Width + 1, rbPlanetShieldResearch.Height + 1)
-        If Player(Current).ShieldResearched Then e.Graphics.DrawRectangle(New Pen(Color.Black), rbPlasmaShieldResearch.Left - 1, rbPlasmaShieldResearch.Top - 1, rbPlasmaShieldResearch.Width + 1, rbPlasmaShieldResearch.Height + 1)
+        If Player(Current).Missile1Researched = True Then e.Graphics.DrawRectangle(Pens.Black, rbMissileBase2Research.Left - 1, rbMissileBase2Research.Top - 1, rbMissileBase1Research.Width + 1, rbMissileBase1Research.Height + 1)
+        If Player(Current).Missile2Researched = True Then e.Graphics.DrawRectangle(Pens.Black, rbPlanetShieldResearch.Left - 1, rbPlanetShieldResearch.Top - 1, rbPlanetShieldResearch.Width + 1, rbPlanetShieldResearch.Height + 1)
+        If Player(Current).ShieldResearched Then e.Graphics.DrawRectangle(Pens.Black, rbPlasmaShieldResearch.Left - 1, rbPlasmaShieldResearch.Top - 1, rbPlasmaShieldResearch.Width + 1, rbPlasmaShieldResearch.Height + 1)
 
     End Sub
 End Class

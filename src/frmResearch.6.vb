@@ -213,16 +213,15 @@ Partial Public Class frmResearch
         ElseIf sender Is PictureBox25 Then
             Height = 6
             the_text = "Requirements: Long-range Scanner research" & vbCrLf & "Purchase Available/Required: Each planet can have a scanner jamming device, which can prevent the other player from scanning the planet."
-            ' Six lines make a 90 px box, but this offset is 52, so the box overlaps the icon by
-            ' 38 px rather than 8.
-            TextBox1.Location = New Point(TabPage1.Left + 11, PictureBox25.Top - 52)
+            ' Six lines, 90 px, so 82 up to keep the 8 px overlap.
+            TextBox1.Location = New Point(TabPage1.Left + 11, PictureBox25.Top - 82)
             TextBox1.Size = New Size(width, 15 * Height)
             TextBox1.Text = the_text
             txtTree.Text = "Scanner Jamming" & Tips_Display(Player(Current).JammerResearchDone, Player(Current).JammerResearched)
         ElseIf sender Is PictureBox26 Then
             Height = 6
             the_text = "Requirements: Long-range Scanner research" & vbCrLf & "Purchase Available/Required: None - shows possible landing sites for enemy ships, and helps to reveal ships with cloaking devices."
-            TextBox1.Location = New Point(TabPage1.Left + 11, PictureBox26.Top - 52)
+            TextBox1.Location = New Point(TabPage1.Left + 11, PictureBox26.Top - 82)
             TextBox1.Size = New Size(width, 15 * Height)
             TextBox1.Text = the_text
             txtTree.Text = "Warp Scanner" & Tips_Display(Player(Current).WarpScannerResearchDone, Player(Current).WarpScannerResearched)

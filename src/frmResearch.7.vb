@@ -276,6 +276,6 @@ Partial Public Class frmResearch
     End Sub
     Private Sub TabControl1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles TabControl1.Paint
         ' this changes the tab color to match the background
-        e.Graphics.FillRectangle(New SolidBrush(Color.LightSlateGray), 0, 0, TabControl1.Width, TabControl1.Height)
+        e.Graphics.FillRectangle(Brushes.LightSlateGray, 0, 0, TabControl1.Width, TabControl1.Height)
     End Sub
 End Class

@@ -113,8 +113,8 @@ Public Class frmStart
         ' and after every event to refresh stats.
         CreatePlanetIndex(Me, fStartBattle1.getAnnounce())
         ' The event range starts at 36 and shrinks to drop events this planet cannot carry. With
-        ' no mechs it becomes 30, which removes mech cases 31 to 36. Otherwise, with no troops, it
-        ' becomes 22, which removes both the troop cases 23 to 30 and the mech cases.
+        ' no troops it becomes 22, which removes both the troop cases 23 to 30 and the mech cases
+        ' 31 to 36. Otherwise, with no mechs, it becomes 30, which removes the mech cases.
         num = 36
         ' Random.Next(n) returns 0 to n - 1, so with 3 planets nnum is 0, 1 or 2. PlanetIndex must
         ' hold at least NumPlanets entries after CreatePlanetIndex, since nnum indexes it
@@ -123,10 +123,10 @@ Public Class frmStart
         planetName = Planet(PlanetIndex(nnum)).Name
 
         'Can't have enemy planet events if you don't own any to enemy
-        If Planet(PlanetIndex(nnum)).AssaultTroops <= 0 Then
-            num = num - 6
-        ElseIf Planet(PlanetIndex(nnum)).Troops <= 0 Then
+        If Planet(PlanetIndex(nnum)).Troops <= 0 Then
             num = num - 14
+        ElseIf Planet(PlanetIndex(nnum)).AssaultTroops <= 0 Then
+            num = num - 6
         End If
 
         ' Ra.Next(1, num + 1) returns 1 to num inclusive. So 36 can draw any case, 30 stops before
@@ -634,7 +634,7 @@ Public Class frmStart
         Dim words() As String
 
         ' Activated can fire more than once. Each time, this branch plays the sound and refills
-        ' the labels from IntelType.
+        ' the labels from IntelType; a random event is rolled only the first time.
         If Invoke_Intel = "Intel" Then
             Me.Text = "Intel"
             Me.lIntel.Text = "Intel Report"
@@ -655,6 +655,7 @@ Public Class frmStart
                     Me.cmdIntelNo.Visible = False
                     Me.lEventName.Text = " "
                     ShowRandomEvent()
+                    IntelType = ""
                 Case "Reprogram Mechs"
                     Me.cmdIntelYes.Visible = True
                     Me.cmdIntelNo.Visible = True
@@ -778,6 +779,7 @@ Public Class frmStart
                 ' The captured mechs join ActivePlanet, and its strength is recomputed right
                 ' after.
                 Planet(ActivePlanet).AssaultTroops = Planet(ActivePlanet).AssaultTroops + ReprogramNum
+                Player(Current).NumAssaultTroops = Player(Current).NumAssaultTroops + ReprogramNum
                 SetCombatStrength(ActivePlanet)
                 Unload_Intel()
             Case Else

@@ -20,7 +20,7 @@ Partial Public Class frmWait
     '---------------------------------------------------------------------------------------------
     Private Sub TextBox1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
         '----------------------------------------------------------------------------------------------
-        e.Graphics.FillRectangle(New SolidBrush(Color.White), 0, 0, TextBox1.Width - 1, TextBox1.Height - 1)
+        e.Graphics.FillRectangle(Brushes.White, 0, 0, TextBox1.Width - 1, TextBox1.Height - 1)
 
     End Sub
 
@@ -47,7 +47,7 @@ Partial Public Class frmWait
     Private Sub frmWait_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
 
         Dim myPen As Pen
-        myPen = New Pen(Drawing.Color.White)
+        myPen = Pens.White
         ' White frame drawn 5 pixels inside the 242 x 295 client area.
         e.Graphics.DrawRectangle(myPen, 5, 5, 229, 282)
     End Sub

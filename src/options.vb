@@ -615,37 +615,37 @@ Partial Public Class options
     'Additions for paint event to panels to create border
     Private Sub pPlayerName_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pPlayerName.Paint
         ' The panel is 240x264, so this border runs from 5 to 233 across and 5 to 260 down.
-        e.Graphics.DrawRectangle(New Pen(Color.White), 5, 5, 228, 255)
+        e.Graphics.DrawRectangle(Pens.White, 5, 5, 228, 255)
     End Sub
 
     Private Sub pChoosePlayer_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pChoosePlayer.Paint
-        e.Graphics.DrawRectangle(New Pen(Color.White), 5, 5, 228, 255)
+        e.Graphics.DrawRectangle(Pens.White, 5, 5, 228, 255)
     End Sub
 
     Private Sub pGameOptions_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pGameOptions.Paint
-        e.Graphics.DrawRectangle(New Pen(Color.White), 5, 5, 228, 255)
+        e.Graphics.DrawRectangle(Pens.White, 5, 5, 228, 255)
     End Sub
 
     Private Sub pVictory_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pVictory.Paint
-        e.Graphics.DrawRectangle(New Pen(Color.White), 5, 5, 228, 255)
+        e.Graphics.DrawRectangle(Pens.White, 5, 5, 228, 255)
     End Sub
 
     Private Sub PictureBox1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PictureBox1.Paint
         ' DrawRectangle covers width+1 pixels, so the -1 keeps the border inside. On a 56x50 box
         ' it ends at 55,49.
-        e.Graphics.DrawRectangle(New Pen(Color.GreenYellow), 0, 0, PictureBox1.Width - 1, PictureBox1.Height - 1)
+        e.Graphics.DrawRectangle(Pens.GreenYellow, 0, 0, PictureBox1.Width - 1, PictureBox1.Height - 1)
     End Sub
 
     Private Sub PictureBox2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PictureBox2.Paint
-        e.Graphics.DrawRectangle(New Pen(Color.GreenYellow), 0, 0, PictureBox2.Width - 1, PictureBox2.Height - 1)
+        e.Graphics.DrawRectangle(Pens.GreenYellow, 0, 0, PictureBox2.Width - 1, PictureBox2.Height - 1)
     End Sub
 
     Private Sub PictureBox3_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PictureBox3.Paint
-        e.Graphics.DrawRectangle(New Pen(Color.GreenYellow), 0, 0, PictureBox3.Width - 1, PictureBox3.Height - 1)
+        e.Graphics.DrawRectangle(Pens.GreenYellow, 0, 0, PictureBox3.Width - 1, PictureBox3.Height - 1)
     End Sub
 
     Private Sub PictureBox4_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PictureBox4.Paint
-        e.Graphics.DrawRectangle(New Pen(Color.GreenYellow), 0, 0, PictureBox4.Width - 1, PictureBox4.Height - 1)
+        e.Graphics.DrawRectangle(Pens.GreenYellow, 0, 0, PictureBox4.Width - 1, PictureBox4.Height - 1)
     End Sub
 
     Public Sub from_StartBattle()

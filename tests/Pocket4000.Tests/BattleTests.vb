@@ -108,6 +108,74 @@ Public Class BattleTests
         Player(0).NumResources = 30
         Dim said As List(Of String) = MessagesDuring(Sub() ClickOn(battle.pbLaunchIon))
         Assert.That(BeamOn, [Is].True, String.Join(" | ", said))
+        Dim target As Integer = Array.FindIndex(Planet, Function(p) p.InBeamRange)
+        Assert.That(CyanNearMidway(0, target), [Is].True, "the beam's line is drawn")
+        ClickOn(battle.pbLaunchIon)
+        Assert.That(New Object() {BeamOn, CyanNearMidway(0, target)}, [Is].EqualTo(New Object() {False, False}), "turned off, no line is left")
+    End Sub
+
+    ''' <summary>
+    ''' Whether PB1 shows cyan next to the middle of the line between two planets' centres.
+    ''' </summary>
+    Private Function CyanNearMidway(ByVal from As Integer, ByVal target As Integer) As Boolean
+        Dim a As Control = PlanetPicture(battle, from), b As Control = PlanetPicture(battle, target)
+        Dim shot As New Bitmap(battle.PB1.Width, battle.PB1.Height)
+        battle.PB1.DrawToBitmap(shot, New Rectangle(0, 0, shot.Width, shot.Height))
+        Dim x As Integer = (a.Left + a.Width \ 2 + b.Left + b.Width \ 2) \ 2, y As Integer = (a.Top + a.Height \ 2 + b.Top + b.Height \ 2) \ 2
+        For dx As Integer = -1 To 1
+            For dy As Integer = -1 To 1
+                If shot.GetPixel(x + dx, y + dy).ToArgb() = Color.Cyan.ToArgb() Then Return True
+            Next
+        Next
+        Return False
+    End Function
+
+    <Test>
+    Public Sub LaunchOptionsMustBeAffordableTogether()
+        Player(0).UltraWarpResearched = True
+        Player(0).CloakingResearched = True
+        Player(0).NumResources = 7
+        ClickOn(battle.pbLaunch)
+        Dim launch As frmBattle2 = Shown(Of frmBattle2)()
+        launch.cmdShips1.PerformClick()
+        ClickOn(launch.cbUltraWarp)
+        Dim said As List(Of String) = MessagesDuring(Sub() ClickOn(launch.cbCloak))
+        Assert.That(said, [Is].EqualTo(New String() {"The Cloaking Device costs 3 resources to power up"}))
+        Assert.That(New Object() {launch.cbUltraWarp.Checked, launch.cbCloak.Checked}, [Is].EqualTo(New Object() {True, False}))
+    End Sub
+
+    <Test>
+    Public Sub EtaPanelsShowNothingThatArrivesLaterThanThreeTurns()
+        Dim enemy As Integer = Array.FindIndex(Planet, Function(p) p.Owner = Others(0))
+        Planet(enemy).BeamETA = TurnNumber + 5
+        Planet(enemy).BioRocketETA = TurnNumber + 5
+        ClickOn(battle.pbIon)
+        Dim panel As frmBattle2 = Shown(Of frmBattle2)()
+        Focus(panel)
+        Assert.That(New Object() {panel.lIonStatus.Visible, panel.lIHomon1.Visible}, [Is].EqualTo(New Object() {True, False}))
+        ClickOn(battle.pbRocket)
+        Focus(panel)
+        Assert.That(New Object() {panel.lRocketStatus.Visible, panel.lRHomon1.Visible}, [Is].EqualTo(New Object() {True, False}))
+    End Sub
+
+    <Test>
+    Public Sub RandomEventIsRolledOncePerReport()
+        IntelType = "Random Event"
+        Invoke_Intel = "Intel"
+        Dim seen As New List(Of String)
+        Dim ticker As New Timer()
+        ticker.Interval = 100
+        AddHandler ticker.Tick, Sub()
+                                    ticker.Stop()
+                                    For i As Integer = 1 To 2
+                                        Focus(battle.fIntel)
+                                        seen.Add(String.Join(",", Player(0).NumResources, Player(0).NumTroops, Planet(0).Resources, Planet(0).Troops, Planet(0).AssaultTroops, battle.fIntel.lMessage.Text))
+                                    Next
+                                    battle.fIntel.cmdIntelOK.PerformClick()
+                                End Sub
+        ticker.Start()
+        battle.fIntel.ShowDialog()
+        Assert.That(seen(1), [Is].EqualTo(seen(0)))
     End Sub
 
     <Test>
