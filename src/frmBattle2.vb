@@ -144,10 +144,9 @@ Partial Class frmBattle2
 
     Public Sub CreateIonBeamIndex()
         Dim Counter As Integer
+        IonBeamETATest = 0
         ' Slots start at 1, so IonBeamIndex(0) is never filled. The Show routines read slots 1 to
         ' 3.
-        Dim IndexCounter As Integer = 1
-        IonBeamETATest = 0
         IonBeamCounter = 0
 
         ' Scans planet indices 0 to 58. Only planets owned by one of Others(0..3) or by owner 8
@@ -161,10 +160,9 @@ Partial Class frmBattle2
                         IonBeamETATest = Planet(Counter).BeamETA - TurnNumber
                         If IonBeamETATest <= 3 Then
                             If IonBeamETATest > 0 Then
-                                ' Only the three slots that the Show routines read are filled.
-                                If IndexCounter <= 3 Then IonBeamIndex(IndexCounter) = Counter
-                                IndexCounter = IndexCounter + 1
                                 IonBeamCounter = IonBeamCounter + 1
+                                ' Only the three slots that the Show routines read are filled.
+                                If IonBeamCounter <= 3 Then IonBeamIndex(IonBeamCounter) = Counter
                             End If
                         End If
                     End If
@@ -311,11 +309,10 @@ Partial Class frmBattle2
     End Sub
 
     Public Sub CreateRocketIndex()
-        Dim Counter, IndexCounter As Integer
+        Dim Counter As Integer
+        RocketETATest = 0
         ' Slots start at 1, so RocketIndex(0) is never filled. The Show routines read slots 1 to
         ' 3.
-        IndexCounter = 1
-        RocketETATest = 0
         RocketCounter = 0
 
         For Counter = 0 To 58
@@ -327,10 +324,9 @@ Partial Class frmBattle2
                         RocketETATest = Planet(Counter).BioRocketETA - TurnNumber
                         If RocketETATest <= 3 Then
                             If RocketETATest > 0 Then
-                                ' Only the three slots that the Show routines read are filled.
-                                If IndexCounter <= 3 Then RocketIndex(IndexCounter) = Counter
-                                IndexCounter = IndexCounter + 1
                                 RocketCounter = RocketCounter + 1
+                                ' Only the three slots that the Show routines read are filled.
+                                If RocketCounter <= 3 Then RocketIndex(RocketCounter) = Counter
                             End If
                         End If
                     End If
@@ -809,12 +805,18 @@ Partial Class frmBattle2
         End If
     End Sub
 
+    ''' <summary>
+    ''' What the ticked options cost together, as cmdLaunch_Click charges them all at launch.
+    ''' </summary>
+    Private Function TickedOptionsCost() As Integer
+        Return IIf(cbUltraWarp.Checked, UltraWarpCost, 0) + IIf(cbCloak.Checked, CloakingCost, 0) + IIf(cbWormHole.Checked, WormholeCost, 0)
+    End Function
+
     Private Sub cbUltraWarp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbUltraWarp.Click
-        ' The cost is set on every click, so UltraWarpCost is 7 from the first click onward. The
-        ' options already ticked are paid for at launch too, so their costs count here.
+        ' The cost is set on every click, so UltraWarpCost is 7 from the first click onward.
         UltraWarpCost = 7
         If cbUltraWarp.Checked = True Then
-            If Player(Current).NumResources < UltraWarpCost + IIf(cbCloak.Checked, CloakingCost, 0) + IIf(cbWormHole.Checked, WormholeCost, 0) Then
+            If Player(Current).NumResources < TickedOptionsCost() Then
                 PlaySound(GetPath() & "\Quiet.wav")
                 MessageBox.Show("The UltraWarp engine requires" & vbCrLf & " 7 resources to activate", "UltraWarp Not Enabled", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
                 cbUltraWarp.Checked = False
@@ -826,7 +828,7 @@ Partial Class frmBattle2
         ' The cost is set on every click, so CloakingCost is 3 from the first click onward.
         CloakingCost = 3
         If cbCloak.Checked = True Then
-            If Player(Current).NumResources < CloakingCost + IIf(cbUltraWarp.Checked, UltraWarpCost, 0) + IIf(cbWormHole.Checked, WormholeCost, 0) Then
+            If Player(Current).NumResources < TickedOptionsCost() Then
                 PlaySound(GetPath() & "\Quiet.wav")
                 MessageBox.Show("The Cloaking Device costs 3 resources to power up", "Device Not Installed", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
                 cbCloak.Checked = False
@@ -838,7 +840,7 @@ Partial Class frmBattle2
         ' The cost is set on every click, so WormholeCost is 50 from the first click onward.
         WormholeCost = 50
         If cbWormHole.Checked = True Then
-            If Player(Current).NumResources < WormholeCost + IIf(cbUltraWarp.Checked, UltraWarpCost, 0) + IIf(cbCloak.Checked, CloakingCost, 0) Then
+            If Player(Current).NumResources < TickedOptionsCost() Then
                 PlaySound(GetPath() & "\Quiet.wav")
                 MessageBox.Show("The Wormhole Generator requires" & vbCrLf & "50 resources to operate", "Information", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
                 cbWormHole.Checked = False

@@ -91,9 +91,7 @@ Public Class BattleTests
         Assert.That(New Object() {ScannerOn, Planet(1).InScannerRange}, [Is].EqualTo(New Object() {True, True}))
         ' The red circle's radius is the scanner's 1200-unit range, 80 pixels.
         Dim home As Control = PlanetPicture(battle, 0)
-        Dim shot As New Bitmap(battle.PB1.Width, battle.PB1.Height)
-        battle.PB1.DrawToBitmap(shot, New Rectangle(0, 0, shot.Width, shot.Height))
-        Assert.That(shot.GetPixel(CInt(home.Left + home.Width / 2) + 80, CInt(home.Top + home.Height / 2)).ToArgb(), [Is].EqualTo(Color.Red.ToArgb()))
+        Assert.That(MapShot().GetPixel(CInt(home.Left + home.Width / 2) + 80, CInt(home.Top + home.Height / 2)).ToArgb(), [Is].EqualTo(Color.Red.ToArgb()))
         ClickOn(battle.pbScan)
         Assert.That(ScannerOn, [Is].False)
     End Sub
@@ -115,12 +113,20 @@ Public Class BattleTests
     End Sub
 
     ''' <summary>
+    ''' The battle map PB1 as it is drawn, with its paint handlers.
+    ''' </summary>
+    Private Function MapShot() As Bitmap
+        Dim shot As New Bitmap(battle.PB1.Width, battle.PB1.Height)
+        battle.PB1.DrawToBitmap(shot, New Rectangle(0, 0, shot.Width, shot.Height))
+        Return shot
+    End Function
+
+    ''' <summary>
     ''' Whether PB1 shows cyan next to the middle of the line between two planets' centres.
     ''' </summary>
     Private Function CyanNearMidway(ByVal from As Integer, ByVal target As Integer) As Boolean
         Dim a As Control = PlanetPicture(battle, from), b As Control = PlanetPicture(battle, target)
-        Dim shot As New Bitmap(battle.PB1.Width, battle.PB1.Height)
-        battle.PB1.DrawToBitmap(shot, New Rectangle(0, 0, shot.Width, shot.Height))
+        Dim shot As Bitmap = MapShot()
         Dim x As Integer = (a.Left + a.Width \ 2 + b.Left + b.Width \ 2) \ 2, y As Integer = (a.Top + a.Height \ 2 + b.Top + b.Height \ 2) \ 2
         For dx As Integer = -1 To 1
             For dy As Integer = -1 To 1
