@@ -439,11 +439,11 @@ Partial Public Class frmBattle1
                     Case 1 To 6
                         ' Positions 1 to 6 share one image; 7 (land next turn) and 8
                         ' (disintegrating) each have their own.
-                        picPlayerPath(Ship1Pos - 1).Image = fBattle1.PictureBox12.Image
+                        picPlayerPath(Ship1Pos - 1).Image = fBattle2.PictureBox12.Image
                     Case 7
-                        picPlayerPath(Ship1Pos - 1).Image = fBattle1.PictureBox13.Image
+                        picPlayerPath(Ship1Pos - 1).Image = fBattle2.PictureBox13.Image
                     Case 8
-                        picPlayerPath(Ship1Pos - 1).Image = fBattle1.PictureBox14.Image
+                        picPlayerPath(Ship1Pos - 1).Image = fBattle2.PictureBox14.Image
                 End Select
 
                 'set wormhole version strings & follow path
@@ -578,11 +578,11 @@ Partial Public Class frmBattle1
                     If Ships(I).Launched = True Then
                         Select Case Ship1Pos
                             Case 1 To 6
-                                picPlayerPath(Ship1Pos - 1).Image = fBattle1.PictureBox12.Image
+                                picPlayerPath(Ship1Pos - 1).Image = fBattle2.PictureBox12.Image
                             Case 7
-                                picPlayerPath(Ship1Pos - 1).Image = fBattle1.PictureBox13.Image
+                                picPlayerPath(Ship1Pos - 1).Image = fBattle2.PictureBox13.Image
                             Case 8
-                                picPlayerPath(Ship1Pos - 1).Image = fBattle1.PictureBox14.Image
+                                picPlayerPath(Ship1Pos - 1).Image = fBattle2.PictureBox14.Image
                         End Select
 
                         If I = 0 Or I = 2 Or I = 4 Or I = 6 Or I = 8 Then

@@ -535,9 +535,9 @@ Partial Public Class frmBattle1
     End Sub
 
     Private Sub pbRocket_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pbRocket.Click
-        ' pane is set before Show so the pane name is in place when fBattle1 appears.
+        ' pane is set before Show so the pane name is in place when fBattle2 appears.
         pane = "pRocketETA"
-        fBattle1.Show()
+        fBattle2.Show()
     End Sub
 
     Private Sub pbGrid_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pbGrid.MouseDown
@@ -574,7 +574,7 @@ Partial Public Class frmBattle1
 
     Private Sub pbIon_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pbIon.Click
         pane = "pIonETA"
-        fBattle1.Show()
+        fBattle2.Show()
     End Sub
 
     ''' <summary>

@@ -137,11 +137,11 @@ Partial Public Class frmBattle1
 	Private Sub ShowPlanetInfo(ByVal Index As Integer)
 		Dim levelind As Integer
 		
-		' ShowPlanet runs before Show so the form appears already filled. fBattle1 must be set
+		' ShowPlanet runs before Show so the form appears already filled. fBattle2 must be set
 		' before any owned planet is clicked.
-		fBattle1.ShowPlanet(Index)
+		fBattle2.ShowPlanet(Index)
 		pane = "pPlanetView"
-		fBattle1.Show()
+		fBattle2.Show()
 	End Sub
 	
 	Private Sub pbMain_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles pbMain.Click

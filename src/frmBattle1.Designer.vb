@@ -4,7 +4,7 @@ Partial Public Class frmBattle1
     Dim picsPlanet(2) As System.Windows.Forms.PictureBox
     Dim Aliens(3) As String
     Dim fEnd As New frmEND()
-    Dim fBattle1 As New frmBattle2(Me)
+    Dim fBattle2 As New frmBattle2(Me)
     Dim fResearch As New frmResearch(Me)
     Dim fAnnounce As New frmAnnounce(Me)
     Dim picPlanet(58) As System.Windows.Forms.PictureBox

@@ -168,37 +168,37 @@ Partial Public Class frmBattle1
 
         ' A ship already in flight cannot be picked again.
         If Ships(Player(Current).Ship1).Launched = True Then
-            fBattle1.cmdShips1.Enabled = False
+            fBattle2.cmdShips1.Enabled = False
         End If
         If Ships(Player(Current).Ship2).Launched = True Then
-            fBattle1.cmdShips2.Enabled = False
+            fBattle2.cmdShips2.Enabled = False
         End If
         ' Ship 2 can only be chosen after ship 1 has launched.
         If Ships(Player(Current).Ship1).Launched = False Then
-            fBattle1.cmdShips2.Enabled = False
+            fBattle2.cmdShips2.Enabled = False
         End If
         ' Troop and mech counts and every launch option start cleared each time the launch form
         ' opens.
-        fBattle1.hsbTroops.Enabled = False
-        fBattle1.hsbMechs.Enabled = False
-        fBattle1.lTroopsNum.Text = CStr(0)
-        fBattle1.lMechsNum.Text = CStr(0)
-        fBattle1.cbSabotage.Checked = False
-        fBattle1.cbUltraWarp.Checked = False
-        fBattle1.cbCloak.Checked = False
-        fBattle1.cbWormHole.Checked = False
+        fBattle2.hsbTroops.Enabled = False
+        fBattle2.hsbMechs.Enabled = False
+        fBattle2.lTroopsNum.Text = CStr(0)
+        fBattle2.lMechsNum.Text = CStr(0)
+        fBattle2.cbSabotage.Checked = False
+        fBattle2.cbUltraWarp.Checked = False
+        fBattle2.cbCloak.Checked = False
+        fBattle2.cbWormHole.Checked = False
 
         ' The wormhole option is shown only once it has been researched.
         If Player(Current).WormholeResearched = True Then
-            fBattle1.cbWormHole.Visible = True
-            fBattle1.lWormHole.Visible = True
+            fBattle2.cbWormHole.Visible = True
+            fBattle2.lWormHole.Visible = True
         Else
-            fBattle1.cbWormHole.Visible = False
-            fBattle1.lWormHole.Visible = False
+            fBattle2.cbWormHole.Visible = False
+            fBattle2.lWormHole.Visible = False
         End If
 
         ' This form is hidden rather than closed, so its state stays for the return.
-        fBattle1.Show()
+        fBattle2.Show()
         Me.Hide()
 
     End Sub

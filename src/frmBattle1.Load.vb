@@ -84,15 +84,15 @@ Partial Public Class frmBattle1
     End Sub
 
     ''' <summary>
-    ''' fBattle1 and fIntel must be assigned before the form loads, because both are used here.
+    ''' fBattle2 and fIntel must be assigned before the form loads, because both are used here.
     ''' </summary>
     Private Sub frmBattle1_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         assign_PlanetPlayerPaths()
 
         'Set each picture that is loaded to a picture position--------------------------------------------------
-        picsPlanet(0) = fBattle1.path0
-        picsPlanet(1) = fBattle1.path6
-        picsPlanet(2) = fBattle1.path7
+        picsPlanet(0) = fBattle2.path0
+        picsPlanet(1) = fBattle2.path6
+        picsPlanet(2) = fBattle2.path7
 
         ControlBox = False
         fIntel.from_Start(Me)
@@ -181,15 +181,15 @@ Partial Public Class frmBattle1
             ' Background values outside 1 to 5 leave pbMain's image unchanged.
             Select Case MainScreen
                 Case 1
-                    pbMain.Image = fBattle1.PictureBox7.Image
+                    pbMain.Image = fBattle2.PictureBox7.Image
                 Case 2
-                    pbMain.Image = fBattle1.PictureBox8.Image
+                    pbMain.Image = fBattle2.PictureBox8.Image
                 Case 3
-                    pbMain.Image = fBattle1.PictureBox9.Image
+                    pbMain.Image = fBattle2.PictureBox9.Image
                 Case 4
-                    pbMain.Image = fBattle1.PictureBox10.Image
+                    pbMain.Image = fBattle2.PictureBox10.Image
                 Case 5
-                    pbMain.Image = fBattle1.PictureBox11.Image
+                    pbMain.Image = fBattle2.PictureBox11.Image
             End Select
 
             ' The index must be set before the paint handler is attached and the control

@@ -582,15 +582,15 @@ Partial Public Class frmBattle1
                     ' current image in place.
                     Select Case Planet(index).BackGround
                         Case 1
-                            pbMain.Image = fBattle1.PictureBox7.Image
+                            pbMain.Image = fBattle2.PictureBox7.Image
                         Case 2
-                            pbMain.Image = fBattle1.PictureBox8.Image
+                            pbMain.Image = fBattle2.PictureBox8.Image
                         Case 3
-                            pbMain.Image = fBattle1.PictureBox9.Image
+                            pbMain.Image = fBattle2.PictureBox9.Image
                         Case 4
-                            pbMain.Image = fBattle1.PictureBox10.Image
+                            pbMain.Image = fBattle2.PictureBox10.Image
                         Case 5
-                            pbMain.Image = fBattle1.PictureBox11.Image
+                            pbMain.Image = fBattle2.PictureBox11.Image
                     End Select
 
                     ' pbMainDraw_Paint reads PBMainIndex. It must be set before the handler is
