@@ -93,18 +93,18 @@ Public Class frmAnnounce
     ''' </summary>
     Private Sub WinnerAlien()
         Select Case Winner
-            Case 4
+            Case Klang
                 lWin.Text = "Klangs Have Won!"
                 ' The leading vbCrLf pushes the message down one line inside the 55-pixel-high
                 ' label.
                 lMessage.Text = vbCrLf + "Klangs have won the game." + vbCrLf + "Better try next time."
-            Case 5
+            Case Xen
                 lWin.Text = "Xens Have Won!"
                 lMessage.Text = vbCrLf + "Xens have won the game." + vbCrLf + "Better try next time."
-            Case 6
+            Case Hrspa
                 lWin.Text = "Hrspas Have Won!"
                 lMessage.Text = vbCrLf + "Hrspas have won the game." + vbCrLf + "Better try next time."
-            Case 7
+            Case Vletto
                 lWin.Text = "Vlettos Have Won!"
                 lMessage.Text = vbCrLf + "Vlettos have won the game." + vbCrLf + "Better try next time."
 

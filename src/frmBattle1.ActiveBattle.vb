@@ -287,22 +287,22 @@ Partial Public Class frmBattle1
                     Dim I As Integer
                     For I = 0 To 58
                         Select Case Planet(I).Owner
-                            Case 4
+                            Case Klang
                                 Alien4 += 1
-                            Case 5
+                            Case Xen
                                 Alien5 += 1
-                            Case 6
+                            Case Hrspa
                                 Alien6 += 1
-                            Case 7
+                            Case Vletto
                                 Alien7 += 1
                         End Select
                     Next I
                     ' The colon puts Exit Sub inside the single-line If, so it runs only when that
                     ' alien wins.
-                    If Alien4 >= VictoryNumber Then ShowWinElse(4) : Exit Sub
-                    If Alien5 >= VictoryNumber Then ShowWinElse(5) : Exit Sub
-                    If Alien6 >= VictoryNumber Then ShowWinElse(6) : Exit Sub
-                    If Alien7 >= VictoryNumber Then ShowWinElse(7) : Exit Sub
+                    If Alien4 >= VictoryNumber Then ShowWinElse(Klang) : Exit Sub
+                    If Alien5 >= VictoryNumber Then ShowWinElse(Xen) : Exit Sub
+                    If Alien6 >= VictoryNumber Then ShowWinElse(Hrspa) : Exit Sub
+                    If Alien7 >= VictoryNumber Then ShowWinElse(Vletto) : Exit Sub
                 End If
             Case "NumResources"
                 If Player(Current).NumResources >= VictoryNumber Then ShowWinElse()

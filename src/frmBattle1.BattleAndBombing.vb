@@ -256,7 +256,7 @@ Partial Public Class frmBattle1
                 ' loses points for each defence. For example, 8 troops (-2), 3 mechs (-3) and
                 ' basic missiles (-2), with no shields, no scanner and no alert, give 88. With
                 ' every penalty at its maximum (-6, -5, -4, -10, -5, -45) att falls to 20.
-                If Planet(Index).Owner < 4 Then
+                If Planet(Index).Owner < Klang Then
                     att = 95
                     Select Case Planet(Index).Troops
                         Case 0 To 5 : att = att - 1

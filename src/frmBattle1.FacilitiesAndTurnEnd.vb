@@ -337,34 +337,34 @@ Partial Public Class frmBattle1
                 If KlangOn Then
                     TextB1.Text = "Klangs are making their move"
                     MessageBox.Show("Klangs are making their move", "Klangs")
-                    CheckAlienInvasions(4)
-                    CheckForAliens(4)
-                    UpdateAliens(4)
-                    AlienExpansion(4)
+                    CheckAlienInvasions(Klang)
+                    CheckForAliens(Klang)
+                    UpdateAliens(Klang)
+                    AlienExpansion(Klang)
                 End If
                 If XenOn Then
                     TextB1.Text = "Xens are making their move"
                     MessageBox.Show("Xens are making their move", "Xens")
-                    CheckAlienInvasions(5)
-                    CheckForAliens(5)
-                    UpdateAliens(5)
-                    AlienExpansion(5)
+                    CheckAlienInvasions(Xen)
+                    CheckForAliens(Xen)
+                    UpdateAliens(Xen)
+                    AlienExpansion(Xen)
                 End If
                 If HrspaOn Then
                     TextB1.Text = "Hrspas are making their move"
                     MessageBox.Show("Hrspas are making their move", "Hrspas")
-                    CheckAlienInvasions(6)
-                    CheckForAliens(6)
-                    UpdateAliens(6)
-                    AlienExpansion(6)
+                    CheckAlienInvasions(Hrspa)
+                    CheckForAliens(Hrspa)
+                    UpdateAliens(Hrspa)
+                    AlienExpansion(Hrspa)
                 End If
                 If VlettoOn Then
                     TextB1.Text = "Vlettos are making their move"
                     MessageBox.Show("Vlettos are making their move", "Vlettos")
-                    CheckAlienInvasions(7)
-                    CheckForAliens(7)
-                    UpdateAliens(7)
-                    AlienExpansion(7)
+                    CheckAlienInvasions(Vletto)
+                    CheckForAliens(Vletto)
+                    UpdateAliens(Vletto)
+                    AlienExpansion(Vletto)
                 End If
                 cmdResearch.Enabled = True
                 TextB1.ForeColor = Color.Yellow
@@ -398,9 +398,9 @@ Partial Public Class frmBattle1
                 ' Current is always below 4 after the rotation, so this test reduces to owners 4
                 ' through 7. Only alien planets get a red frame. Owner 8 is a free planet and is
                 ' never marked.
-                If Planet(i).Owner <> Current And Planet(i).Owner <> 8 _
-                And (Planet(i).Owner = 7 Or Planet(i).Owner = 6 _
-                Or Planet(i).Owner = 5 Or Planet(i).Owner = 4) Then
+                If Planet(i).Owner <> Current And Planet(i).Owner <> Neutral _
+                And (Planet(i).Owner = Vletto Or Planet(i).Owner = Hrspa _
+                Or Planet(i).Owner = Xen Or Planet(i).Owner = Klang) Then
                     enemyPlanet = picPlanet(i)
                     AddHandler enemyPlanet.Paint, AddressOf Me.DrawEnemyCircles
                     enemyPlanet.Invalidate()
@@ -481,7 +481,7 @@ Partial Public Class frmBattle1
                 If k > 58 Then k = 58
                 For m = j To k
                     ' Only visible free planets can be landed on.
-                    If Planet(m).Owner = 8 And picPlanet(m).Visible Then
+                    If Planet(m).Owner = Neutral And picPlanet(m).Visible Then
                         Select Case AILevel
                             Case 0
                                 n = AlienRandom.Next(0, 61)

@@ -154,10 +154,10 @@ Partial Public Class frmBattle1
         fillPlanets()
         For x = 0 To 58
             If Planet(x).Owner <> Current Then
-                If Planet(x).Owner <> 8 Then
+                If Planet(x).Owner <> Neutral Then
                     ' Only planets owned by 4 to 7 get enemy markings. Owner 8 and the current
                     ' player are skipped.
-                    If (Planet(x).Owner = 7) Or (Planet(x).Owner = 6) Or (Planet(x).Owner = 5) Or (Planet(x).Owner = 4) Then
+                    If (Planet(x).Owner = Vletto) Or (Planet(x).Owner = Hrspa) Or (Planet(x).Owner = Xen) Or (Planet(x).Owner = Klang) Then
                         enemyPlanet = picPlanet(x)
                         AddHandler enemyPlanet.Paint, AddressOf DrawEnemyCircles
                         enemyPlanet.Invalidate()
@@ -225,7 +225,7 @@ Partial Public Class frmBattle1
                     fColor = Color.Magenta
                 ' Owners that match no case keep the previous planet's color. The owner-8 test
                 ' below stops that stale value from drawing an outline.
-                Case 4, 5, 6, 7
+                Case Klang, Xen, Hrspa, Vletto
                     fColor = Color.FromArgb(255, 150, 0)
             End Select
             pics = picPlanet(x)
@@ -233,7 +233,7 @@ Partial Public Class frmBattle1
             ' outline handler however many times this runs.
             RemoveHandler pics.Paint, AddressOf pics_Paint
             picPlanet(x).Invalidate()
-            If Planet(x).Owner <> 8 Then
+            If Planet(x).Owner <> Neutral Then
                 If fColor.Equals(Color.White) = True Then
                     pics = picPlanet(x)
                     AddHandler pics.Paint, AddressOf pics_Paint

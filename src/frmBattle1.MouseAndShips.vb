@@ -211,7 +211,7 @@ Partial Public Class frmBattle1
             If Planet(Index).Owner = Current Then
                 TextB1.ForeColor = Color.Yellow
                 TextB1.Text = " " & Planet(Index).Name & ":  R:" & Planet(Index).Resources & "  T:" & Planet(Index).Troops & "  M: " & Planet(Index).AssaultTroops & "  CS:" & Planet(Index).CombatStrength
-            ElseIf Planet(Index).Owner = 8 Then
+            ElseIf Planet(Index).Owner = Neutral Then
                 TextB1.ForeColor = Color.Green
                 TextB1.Text = " " & Planet(Index).Name & ":  R:" & Planet(Index).Resources
             ElseIf Planet(Index).InScannerRange = True Then
@@ -226,7 +226,7 @@ Partial Public Class frmBattle1
             If TempOwner = Current Then
                 TextB1.ForeColor = Color.Yellow
                 TextB1.Text = " " & Planet(Index).Name & ":  R:" & Planet(Index).Resources & "  T:" & Planet(Index).Troops & "  M:" & Planet(Index).AssaultTroops & "  CS:" & Planet(Index).CombatStrength
-            ElseIf TempOwner = 8 Then
+            ElseIf TempOwner = Neutral Then
                 TextB1.ForeColor = Color.Green
                 TextB1.Text = " " & Planet(Index).Name & ":  R:" & Planet(Index).Resources
             Else

@@ -272,9 +272,9 @@ Partial Public Class frmBattle1
 
                     ' Owners 4 to 7 are aliens and 8 is unclaimed. Only owners below 4 reach the
                     ' attack test.
-                    Case 4 To 7 ' aliens
+                    Case Klang To Vletto ' aliens
                         AttackAliens(index)
-                    Case 8  'unclaimed planet
+                    Case Neutral  'unclaimed planet
                         PlaySound(GetPath() + "\Quiet.wav")
                         ' Claiming an unclaimed planet costs nothing. The whole load becomes the
                         ' garrison with no losses.
@@ -318,7 +318,7 @@ Partial Public Class frmBattle1
                         Dim InitialEnemyTroopStrength As Integer
                         Dim InitialEnemyMechStrength As Integer
 
-                        If Planet(index).Owner < 4 Then
+                        If Planet(index).Owner < Klang Then
                             PlaySound(GetPath() + "\attack.wav")
                             AttackStrength = Ships(activeship).CombatStrength
                             DefenceStrength = Planet(index).CombatStrength 'Set Combat Strength of Planet

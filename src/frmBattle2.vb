@@ -153,7 +153,7 @@ Partial Class frmBattle2
         ' are considered.
         For Counter = 0 To 58
 
-            If Planet(Counter).Owner = Others(0) Or Planet(Counter).Owner = Others(1) Or Planet(Counter).Owner = Others(2) Or Planet(Counter).Owner = Others(3) Or Planet(Counter).Owner = 8 Then
+            If Planet(Counter).Owner = Others(0) Or Planet(Counter).Owner = Others(1) Or Planet(Counter).Owner = Others(2) Or Planet(Counter).Owner = Others(3) Or Planet(Counter).Owner = Neutral Then
 
                 If Planet(Counter).BeamETA > 0 Then
                     If Planet(Counter).BeamETA > TurnNumber Then
@@ -317,7 +317,7 @@ Partial Class frmBattle2
 
         For Counter = 0 To 58
 
-            If Planet(Counter).Owner = Others(0) Or Planet(Counter).Owner = Others(1) Or Planet(Counter).Owner = Others(2) Or Planet(Counter).Owner = Others(3) Or Planet(Counter).Owner = 8 Then
+            If Planet(Counter).Owner = Others(0) Or Planet(Counter).Owner = Others(1) Or Planet(Counter).Owner = Others(2) Or Planet(Counter).Owner = Others(3) Or Planet(Counter).Owner = Neutral Then
 
                 If Planet(Counter).BioRocketETA > 0 Then
                     If Planet(Counter).BioRocketETA > TurnNumber Then

@@ -341,15 +341,15 @@ Partial Public Class options
         If KlangOn = True Then
             ' Alien home planets are Klang 40, Xen 11 and Hrspa 49. These calls run after the
             ' galaxy step and write planet values directly.
-            SetupAliens(4)
+            SetupAliens(Klang)
         End If
 
         If XenOn = True Then
-            SetupAliens(5)
+            SetupAliens(Xen)
         End If
 
         If HrspaOn = True Then
-            SetupAliens(6)
+            SetupAliens(Hrspa)
         End If
 
         'Load the combat and transport ships
@@ -517,11 +517,11 @@ Partial Public Class options
     Public Sub SetupAliens(ByVal Alien As Integer)
         'Klang
         Dim planet_no As Integer
-        If Alien = 4 Then
+        If Alien = Klang Then
             planet_no = 40
-        ElseIf Alien = 6 Then
+        ElseIf Alien = Hrspa Then
             planet_no = 49
-        ElseIf Alien = 5 Then
+        ElseIf Alien = Xen Then
             planet_no = 11
         End If
 
